@@ -1,0 +1,55 @@
+Partial Class frm_Main
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ToolTip As System.Windows.Forms.ToolTip
+    Friend WithEvents OpenFileDialog As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents Timer_Launch As System.Windows.Forms.Timer
+    Friend WithEvents MenuStrip As System.Windows.Forms.MenuStrip
+    Friend WithEvents Menu_File As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Menu_Option As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents dgv_Task As System.Windows.Forms.DataGridView
+    Friend WithEvents grp_Schedule_Items As System.Windows.Forms.GroupBox
+    Friend WithEvents lbl_Msg_Header As System.Windows.Forms.Label
+    Friend WithEvents btn_Open_File As System.Windows.Forms.Button
+    Friend WithEvents btn_Delete_Task As System.Windows.Forms.Button
+    Friend WithEvents cmb_FileName As System.Windows.Forms.ComboBox
+    Friend WithEvents btn_Save_Task As System.Windows.Forms.Button
+    Friend WithEvents NotifyIcon As System.Windows.Forms.NotifyIcon
+    Friend WithEvents NotifyIcon_ContextMenu As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ContextMenu_Show_Dalreza As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents grp_Yearly As System.Windows.Forms.GroupBox
+    Friend WithEvents grp_Monthly As System.Windows.Forms.GroupBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents cmb_Monthly_Day_3 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents cmb_Monthly_Day_2 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents cmb_Monthly_Day_1 As System.Windows.Forms.ComboBox
+    Friend WithEvents grp_Daily As System.Windows.Forms.GroupBox
+    Friend WithEvents Menu_Show_Task As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents cmb_Daily_Hour As System.Windows.Forms.ComboBox
+    Friend WithEvents rbt_Daily_HourMinutes As System.Windows.Forms.RadioButton
+    Friend WithEvents Menu_Show_Log As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents dgv_Log As System.Windows.Forms.DataGridView
+    Friend WithEvents chk_Daily_YN As System.Windows.Forms.CheckBox
+    Friend WithEvents Separator____02 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Menu_Option_License_Order As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Menu_Option_License_Regist As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lbl_Task_Count As System.Windows.Forms.Label
+    Friend WithEvents btn_Exec_Test As System.Windows.Forms.Button
+    Friend WithEvents Menu_Option_Settings As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Separator____03 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents lbl_Check_Interval As System.Windows.Forms.Label
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Menu_Export_Log As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lbl_Msg_Middle As System.Windows.Forms.Label
+    Friend WithEvents btn_Open_SystemTask As System.Windows.Forms.Button
+    Friend WithEvents cmb_SystemTask As System.Windows.Forms.ComboBox
+    Friend WithEvents StatusStrip As System.Windows.Forms.StatusStrip
+    Friend WithEvents lbl_StripStatus_Zoom As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents pnl_Main As System.Windows.Forms.Panel
+    Friend WithEvents Timer_SystemDate As System.Windows.Forms.Timer
+    Friend WithEvents Separator____01 As System.Windows.Forms.ToolStripSeparator
+End Class

@@ -1,0 +1,53 @@
+Partial Class frm_Main
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label1 As Label
+    Friend WithEvents cmb_Daily_Minutes As ComboBox
+    Friend WithEvents Label12 As Label
+    Friend WithEvents txt_Memo As TextBox
+    Friend WithEvents Label13 As Label
+    Friend WithEvents ContextMenu_Exit_Dalreza As ToolStripMenuItem
+    Friend WithEvents Timer_Now As Timer
+    Friend WithEvents lbl_Now As Label
+    Friend WithEvents lbl_Lamp As Label
+    Friend WithEvents lbl_Launch_after_FixedTime As Label
+    Friend WithEvents lbl_Setting_Contents As Label
+    Friend WithEvents grp_Weekly As GroupBox
+    Friend WithEvents cmb_Weekly_DOW_3 As ComboBox
+    Friend WithEvents cmb_Weekly_DOW_2 As ComboBox
+    Friend WithEvents cmb_Weekly_DOW_1 As ComboBox
+    Friend WithEvents Label14 As Label
+    Friend WithEvents Label15 As Label
+    Friend WithEvents Label16 As Label
+    Friend WithEvents Label22 As Label
+    Friend WithEvents cmb_Yearly_Month_3 As ComboBox
+    Friend WithEvents Label21 As Label
+    Friend WithEvents cmb_Yearly_Month_2 As ComboBox
+    Friend WithEvents Label20 As Label
+    Friend WithEvents cmb_Yearly_Month_1 As ComboBox
+    Friend WithEvents cmb_Yearly_Day_3 As ComboBox
+    Friend WithEvents cmb_Yearly_Day_2 As ComboBox
+    Friend WithEvents cmb_Yearly_Day_1 As ComboBox
+    Friend WithEvents Label17 As Label
+    Friend WithEvents Label18 As Label
+    Friend WithEvents Label19 As Label
+    Friend WithEvents cmb_Monthly_Week_N_3 As ComboBox
+    Friend WithEvents cmb_Monthly_DOW_3 As ComboBox
+    Friend WithEvents cmb_Monthly_Week_N_2 As ComboBox
+    Friend WithEvents cmb_Monthly_DOW_2 As ComboBox
+    Friend WithEvents cmb_Monthly_Week_N_1 As ComboBox
+    Friend WithEvents cmb_Monthly_DOW_1 As ComboBox
+    Friend WithEvents Label6 As Label
+    Friend WithEvents Label7 As Label
+    Friend WithEvents Label4 As Label
+    Friend WithEvents Label5 As Label
+    Friend WithEvents Label3 As Label
+    Friend WithEvents Label2 As Label
+    Friend WithEvents Log_Object As DataGridViewTextBoxColumn
+    Friend WithEvents memo As DataGridViewTextBoxColumn
+    Friend WithEvents Date_Time As DataGridViewTextBoxColumn
+    Friend WithEvents Result As DataGridViewTextBoxColumn
+    Friend WithEvents lbl_Current_Power_Status As Label
+    Friend WithEvents ToolStripSeparator12 As ToolStripSeparator
+    Friend WithEvents ヘルプHToolStripMenuItem As ToolStripMenuItem
+End Class

@@ -1,0 +1,27 @@
+Imports DalreZa.cls_DGV
+
+Public Class frm_Task
+
+    Private Sub frm_Schedule_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+
+        '----- Schedule
+        Call cls_DGV.prc_Prepare_dgv_Task_Copied()
+
+        For i As Integer = 0 To dgv_Task_Copied.RowCount - 1
+            ' Index 0 each time, because the remaining rows shift up.
+            dgv_Task_Copied.Rows.RemoveAt(0)
+        Next
+
+        For Ld As Integer = 0 To frm_Main.dgv_Task.RowCount - 1
+            dgv_Task_Copied.Rows.Add()
+            For Lc As Integer = 0 To frm_Main.dgv_Task.ColumnCount - 1
+                ' Cells are copied by position, so frm_Main.dgv_Task must not have more than these
+                ' 26 columns.
+                dgv_Task_Copied(Lc, Ld).Value = frm_Main.dgv_Task(Lc, Ld).Value
+            Next
+        Next
+        dgv_Task_Copied.ClearSelection()
+
+    End Sub
+
+End Class
