@@ -47,10 +47,10 @@ Public Class cls_Function
 
     ' Return True if input text as URL format
     Public Function fnc_is_URL(prmText As String) As Boolean
-        Dim startStr As String = frm_Main.cmb_FileName.Text.Substring(0, 4).ToLower
-        Dim charCount As Integer = frm_Main.cmb_FileName.Text.Length
-        Dim endStr As String = frm_Main.cmb_FileName.Text.Substring(charCount - 4, 4).ToLower
-        Dim endChar As String = frm_Main.cmb_FileName.Text.Substring(charCount - 1, 1).ToLower
+        Dim startStr As String = prmText.Substring(0, 4).ToLower
+        Dim charCount As Integer = prmText.Length
+        Dim endStr As String = prmText.Substring(charCount - 4, 4).ToLower
+        Dim endChar As String = prmText.Substring(charCount - 1, 1).ToLower
 
         If Not (startStr <> "http" AndAlso startStr <> "www." AndAlso
             endStr <> "html" AndAlso endStr <> ".htm" AndAlso
@@ -65,7 +65,7 @@ Public Class cls_Function
     ' Is Exist Any Battery
     Public Function Is_Battery_Exist() As Boolean
         Dim sts As System.Windows.Forms.BatteryChargeStatus
-        sts = System.Windows.Forms.SystemInformation.PowerStatus.BatteryChargeStatus
+        sts = SystemInformation.PowerStatus.BatteryChargeStatus
 
         ' Unknown status counts as no battery.
         If sts = Windows.Forms.BatteryChargeStatus.NoSystemBattery OrElse
@@ -85,6 +85,14 @@ Public Class cls_Function
                             IWshRuntimeLibrary.IWshShortcut_Class)
         Return lnk.TargetPath
     End Function
+
+
+    ' Hand a mail to the user's mail program (the same opener as URL tasks)
+    Public Sub prc_Send_MailTo(prmAddress As String, prmSubject As String, prmBody As String)
+        Process.Start("mailto:" & prmAddress &
+                      "?subject=" & Uri.EscapeDataString(prmSubject) &
+                      "&body=" & Uri.EscapeDataString(prmBody))
+    End Sub
 
 
     ' Check Month

@@ -19,7 +19,7 @@ Public Class cls_Power
         Dim Batt_is_OK As Boolean = True
 
         '電源の状態を調べる
-        Select Case System.Windows.Forms.SystemInformation.PowerStatus.PowerLineStatus
+        Select Case SystemInformation.PowerStatus.PowerLineStatus
             Case PowerLineStatus.Online
                 strPowerline = "AC電源を使用中。"
                 AC_is_OK = True
@@ -31,7 +31,7 @@ Public Class cls_Power
                 AC_is_OK = False
         End Select
 
-        Dim bcs As BatteryChargeStatus = System.Windows.Forms.SystemInformation.PowerStatus.BatteryChargeStatus
+        Dim bcs As BatteryChargeStatus = SystemInformation.PowerStatus.BatteryChargeStatus
 
         'バッテリーの状態を調べる
         If (bcs And BatteryChargeStatus.Unknown) = BatteryChargeStatus.Unknown Then
@@ -52,11 +52,11 @@ Public Class cls_Power
         End If
 
         If AC_is_OK = True AndAlso Batt_is_OK = True Then
-            strPowerline &= "（バッテリー残量：" & (System.Windows.Forms.SystemInformation.PowerStatus.BatteryLifePercent * 100).ToString & "%）"
+            strPowerline &= "（バッテリー残量：" & (SystemInformation.PowerStatus.BatteryLifePercent * 100).ToString & "%）"
         End If
 
         If AC_is_OK = False AndAlso Batt_is_OK = True Then
-            strPowerline &= "バッテリーを使用中。" & "（バッテリー残量：" & (System.Windows.Forms.SystemInformation.PowerStatus.BatteryLifePercent * 100).ToString & "%）"
+            strPowerline &= "バッテリーを使用中。" & "（バッテリー残量：" & (SystemInformation.PowerStatus.BatteryLifePercent * 100).ToString & "%）"
         End If
 
         frm_Main.lbl_Current_Power_Status.Text = "現在の電源状態： " & strPowerline
@@ -66,9 +66,9 @@ Public Class cls_Power
     Public Sub prc_Display_PowerInfo_frm_Settings() 'PowerStatus の取得
 
         With frm_Main
-            .PL_Status = System.Windows.Forms.SystemInformation.PowerStatus.PowerLineStatus
-            .BC_Status = System.Windows.Forms.SystemInformation.PowerStatus.BatteryChargeStatus
-            .BL_Percent = System.Windows.Forms.SystemInformation.PowerStatus.BatteryLifePercent
+            .PL_Status = SystemInformation.PowerStatus.PowerLineStatus
+            .BC_Status = SystemInformation.PowerStatus.BatteryChargeStatus
+            .BL_Percent = SystemInformation.PowerStatus.BatteryLifePercent
 
             My.Forms.frm_Settings.lbl_Power_Information.Text = ""
 
@@ -143,9 +143,9 @@ Public Class cls_Power
 
     Public Sub prc_Check_Power_Condition()
 
-        frm_Main.PL_Status = System.Windows.Forms.SystemInformation.PowerStatus.PowerLineStatus
-        frm_Main.BC_Status = System.Windows.Forms.SystemInformation.PowerStatus.BatteryChargeStatus
-        frm_Main.BL_Percent = System.Windows.Forms.SystemInformation.PowerStatus.BatteryLifePercent
+        frm_Main.PL_Status = SystemInformation.PowerStatus.PowerLineStatus
+        frm_Main.BC_Status = SystemInformation.PowerStatus.BatteryChargeStatus
+        frm_Main.BL_Percent = SystemInformation.PowerStatus.BatteryLifePercent
 
         'ACから電源が供給されているか？
         If frm_Main.PL_Status = System.Windows.Forms.PowerLineStatus.Online Then
@@ -161,7 +161,7 @@ Public Class cls_Power
         Else         '「バッテリー使用時にも起動する」設定のとき
 
             '「バッテリーは接続されていない、またはおかしい」
-            If System.Windows.Forms.SystemInformation.PowerStatus.BatteryChargeStatus = BatteryChargeStatus.NoSystemBattery OrElse System.Windows.Forms.SystemInformation.PowerStatus.BatteryChargeStatus = BatteryChargeStatus.Unknown Then
+            If SystemInformation.PowerStatus.BatteryChargeStatus = BatteryChargeStatus.NoSystemBattery OrElse SystemInformation.PowerStatus.BatteryChargeStatus = BatteryChargeStatus.Unknown Then
                 frm_Main.Is_Power_Condition_OK = False
                 Exit Sub
             End If

@@ -253,8 +253,6 @@ Public Class frm_Export
                     Col_1 = .dgv_Log.Item(1, i).Value.ToString
                     Col_2 = .dgv_Log.Item(2, i).Value.ToString
                     Col_3 = .dgv_Log.Item(3, i).Value.ToString
-                    Col_4 = .dgv_Log.Item(4, i).Value.ToString
-                    Col_5 = .dgv_Log.Item(5, i).Value.ToString
 
                     xmlWtr.WriteStartElement("Line")
                     prc_CreateNode(Col_0, Col_1, Col_2, Col_3, Col_4, Col_5, xmlWtr)
@@ -290,14 +288,6 @@ Public Class frm_Export
 
             xmlWtr.WriteStartElement(.dgv_Log.Columns(3).Name)
             xmlWtr.WriteString(col_3)
-            xmlWtr.WriteEndElement()
-
-            xmlWtr.WriteStartElement(.dgv_Log.Columns(4).Name)
-            xmlWtr.WriteString(col_4)
-            xmlWtr.WriteEndElement()
-
-            xmlWtr.WriteStartElement(.dgv_Log.Columns(5).Name)
-            xmlWtr.WriteString(col_5)
             xmlWtr.WriteEndElement()
         End With
     End Sub

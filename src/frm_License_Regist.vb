@@ -41,7 +41,7 @@ Public Class frm_License_Regist
         Regist_is_Error_Exist = False
 
         ' ユーザー登録項目チェック（更新項目のみ）
-        frm_License_Order.prc_Check_UserInfo(txt_UserName.Text, txt_UserMailAddress.Text, cmb_UserBirthMM.Text, cmb_UserBirthDD.Text)
+        Regist_is_Error_Exist = frm_License_Order.prc_Check_UserInfo(txt_UserName.Text, txt_UserMailAddress.Text, cmb_UserBirthMM.Text, cmb_UserBirthDD.Text)
 
         If Regist_is_Error_Exist = True Then
             MessageBox.Show("ユーザー情報にエラーがあります。" & ControlChars.Cr &

@@ -494,6 +494,9 @@ Partial Public Class frm_Main
 
     Private Sub btn_Save_Task_Click(sender As Object, e As EventArgs) Handles btn_Save_Task.Click
 
+        cls_Check.prc_Input_Check()
+        If Is_Input_OK = False Then Exit Sub
+
         cls_frm_Main.prc_Save_Schedule()
 
     End Sub

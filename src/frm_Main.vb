@@ -69,12 +69,12 @@ Partial Public Class frm_Main
 #Region "変数"
 
     '製品情報
-    Public App_Name As String   'アプリケーション名
-    Public App_Fee As Integer   'アプリケーション料金
+    Public App_Name As String = "DalreZa"   'アプリケーション名
+    Public App_Fee As Integer = 3000   'アプリケーション料金
 
     'ライセンス情報
     Public Is_License_Hold As Boolean 'ライセンス保有状況．True=保有，False=未保有
-    Public Schedule_Limit As Integer 'スケジュール設定可能件数．Plan　0=無制限　1〜9999=件数
+    Public Schedule_Limit As Integer = 3 'スケジュール設定可能件数．Plan　0=無制限　1〜9999=件数
     Public Is_Ignore_Event As Boolean 'スケジュール設定可能件数を超えた場合の動作．True=エラー，False=最新のタスク以降無視
 
     'オブジェクトの入力チェック事前処理
@@ -124,22 +124,22 @@ Partial Public Class frm_Main
     Public Is_Exec_Test As Boolean
 
     'ログ上限件数
-    Public Log_Max As Integer '4，10，100，500，1000，0=無制限
+    Public Log_Max As Integer = 1000 '4，10，100，500，1000，0=無制限
 
     '定数：色
-    Public color_Default As Color
+    Public color_Default As Color = Color.Cornsilk
     ''' <summary>
     ''' Color is a structure, so these fields hold Color.Empty, with an alpha of 0, until they are
     ''' assigned; they are not black by default.
     ''' </summary>
-    Public color_Prompt As Color
-    Public color_Caution As Color
-    Public color_Warning As Color
+    Public color_Prompt As Color = Color.Yellow
+    Public color_Caution As Color = Color.Orange
+    Public color_Warning As Color = Color.Red
 
     'メッセージ
     '定数:メッセージ
-    Public Default_FileName_Msg As String
-    Public Default_lbl_Middle_Msg As String
+    Public Default_FileName_Msg As String = "（ファイル参照、ドロップ、URL 入力、またはシステムタスクで登録してください）"
+    Public Default_lbl_Middle_Msg As String = "↑ ここにファイルをドロップすることもできます"
 
 #End Region
 

@@ -51,6 +51,9 @@ Partial Class frm_Task
         Me.copied_23 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.copied_24 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.copied_25 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.copied_26 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.copied_27 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.copied_28 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         CType(Me.dgv_Task_Copied, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
@@ -69,7 +72,7 @@ Partial Class frm_Task
         Me.dgv_Task_Copied.AllowUserToAddRows = False
         Me.dgv_Task_Copied.AllowUserToDeleteRows = False
         Me.dgv_Task_Copied.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.dgv_Task_Copied.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.copied_0, Me.copied_1, Me.copied_2, Me.copied_3, Me.copied_4, Me.copied_5, Me.copied_6, Me.copied_7, Me.copied_8, Me.copied_9, Me.copied_10, Me.copied_11, Me.copied_12, Me.copied_13, Me.copied_14, Me.copied_15, Me.copied_16, Me.copied_17, Me.copied_18, Me.copied_19, Me.copied_20, Me.copied_21, Me.copied_22, Me.copied_23, Me.copied_24, Me.copied_25})
+        Me.dgv_Task_Copied.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.copied_0, Me.copied_1, Me.copied_2, Me.copied_3, Me.copied_4, Me.copied_5, Me.copied_6, Me.copied_7, Me.copied_8, Me.copied_9, Me.copied_10, Me.copied_11, Me.copied_12, Me.copied_13, Me.copied_14, Me.copied_15, Me.copied_16, Me.copied_17, Me.copied_18, Me.copied_19, Me.copied_20, Me.copied_21, Me.copied_22, Me.copied_23, Me.copied_24, Me.copied_25, Me.copied_26, Me.copied_27, Me.copied_28})
         Me.dgv_Task_Copied.Dock = System.Windows.Forms.DockStyle.Fill
         Me.dgv_Task_Copied.Location = New System.Drawing.Point(0, 0)
         Me.dgv_Task_Copied.Margin = New System.Windows.Forms.Padding(4)
@@ -232,6 +235,21 @@ Partial Class frm_Task
         Me.copied_25.HeaderText = "復帰後起動"
         Me.copied_25.Name = "copied_25"
         '
+        'copied_26
+        '
+        Me.copied_26.HeaderText = "時"
+        Me.copied_26.Name = "copied_26"
+        '
+        'copied_27
+        '
+        Me.copied_27.HeaderText = "時"
+        Me.copied_27.Name = "copied_27"
+        '
+        'copied_28
+        '
+        Me.copied_28.HeaderText = "時"
+        Me.copied_28.Name = "copied_28"
+        '
         'frm_Task
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(120.0!, 120.0!)
@@ -282,4 +300,7 @@ Partial Class frm_Task
     Friend WithEvents copied_23 As DataGridViewTextBoxColumn
     Friend WithEvents copied_24 As DataGridViewTextBoxColumn
     Friend WithEvents copied_25 As DataGridViewTextBoxColumn
+    Friend WithEvents copied_26 As DataGridViewTextBoxColumn
+    Friend WithEvents copied_27 As DataGridViewTextBoxColumn
+    Friend WithEvents copied_28 As DataGridViewTextBoxColumn
 End Class
