@@ -225,7 +225,7 @@ Public Class cls_Info_OS_Hardware
             ' wraps the whole command and the inner pair keeps a path with spaces intact. The >
             ' redirection is done by cmd, so the output lands in the file rather than on the
             ' redirected stream.
-            .Arguments = "/c ""wmic BIOS List /Format > """ & TextFileName & """"
+            .Arguments = "/c ""wmic BIOS List /Format > """ & TextFileName & """"""
         End With
 
         cmd.Start()
@@ -314,7 +314,7 @@ Public Class cls_Info_OS_Hardware
             .RedirectStandardOutput = True
             .RedirectStandardInput = False
             .CreateNoWindow = True
-            .Arguments = "/c ""wmic CPU List /Format > """ & TextFileName & """"
+            .Arguments = "/c ""wmic CPU List /Format > """ & TextFileName & """"""
         End With
 
         cmd.Start()
@@ -428,7 +428,7 @@ Public Class cls_Info_OS_Hardware
             .RedirectStandardOutput = True
             .RedirectStandardInput = False
             .CreateNoWindow = True
-            .Arguments = "/c ""wmic DESKTOPMONITOR List /Format > """ & TextFileName & """"
+            .Arguments = "/c ""wmic DESKTOPMONITOR List /Format > """ & TextFileName & """"""
         End With
 
         cmd.Start()
@@ -706,7 +706,7 @@ Public Class cls_Info_OS_Hardware
             .RedirectStandardOutput = True
             .RedirectStandardInput = False
             .CreateNoWindow = True
-            .Arguments = "/c ""wmic NIC List /Format > """ & TextFileName & """"
+            .Arguments = "/c ""wmic NIC List /Format > """ & TextFileName & """"""
         End With
 
         cmd.Start()
@@ -784,7 +784,7 @@ Public Class cls_Info_OS_Hardware
             .RedirectStandardOutput = True
             .RedirectStandardInput = False
             .CreateNoWindow = True
-            .Arguments = "/c ""wmic SoundDev List /Format > """ & TextFileName & """"
+            .Arguments = "/c ""wmic SoundDev List /Format > """ & TextFileName & """"""
         End With
 
         cmd.Start()
