@@ -62,6 +62,9 @@ Partial Public Class frm_Main
         Else
             ' Minimizing raises Resize, which hides the form and moves it to the tray.
             Me.WindowState = FormWindowState.Minimized
+            ' Under Mono a window that the window manager does not yet manage stays up and raises
+            ' no Resize, so the tray step runs here.
+            If Me.Visible Then frm_Main_Resize(Me, EventArgs.Empty)
             cmb_FileName.SelectedIndex = 0
             cmb_FileName.ForeColor = Color.Black
             btn_Open_File.BackColor = color_Default
