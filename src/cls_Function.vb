@@ -89,9 +89,15 @@ Public Class cls_Function
 
     ' Hand a mail to the user's mail program (the same opener as URL tasks)
     Public Sub prc_Send_MailTo(prmAddress As String, prmSubject As String, prmBody As String)
-        Process.Start("mailto:" & prmAddress &
-                      "?subject=" & Uri.EscapeDataString(prmSubject) &
-                      "&body=" & Uri.EscapeDataString(prmBody))
+        Dim mailTo As String = "mailto:" & prmAddress &
+                               "?subject=" & Uri.EscapeDataString(prmSubject) &
+                               "&body=" & Uri.EscapeDataString(prmBody)
+        Try
+            Process.Start(mailTo)
+        Catch ex As System.ComponentModel.Win32Exception
+            ' Mono finds the desktop's opener but does not start it, so it is started here.
+            Process.Start(New ProcessStartInfo("xdg-open", """" & mailTo & """") With {.UseShellExecute = False})
+        End Try
     End Sub
 
 
@@ -128,7 +134,7 @@ Public Class cls_Function
 
     ' Check Day
     Public Function fnc_IsValid_Day(day As String) As Boolean
-        If day = "" Then
+        If day = "" OrElse day = "末日" Then
             Return True
         Else
             ' Accepts 31 for any month.

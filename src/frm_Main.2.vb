@@ -19,6 +19,12 @@ Partial Public Class frm_Main
     ''' </summary>
     Private Sub frm_Main_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
+        ' Mono raises Load again each time it recreates the window (a change of ShowInTaskbar
+        ' does), so the start runs once, as on Windows.
+        Static Is_Loaded As Boolean
+        If Is_Loaded Then Exit Sub
+        Is_Loaded = True
+
         ' ☆ 初期処理 ☆
 
         Is_Ignore_Event = True

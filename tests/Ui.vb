@@ -105,8 +105,8 @@ Public Module Ui
     Public Function StartMain(taskLines() As String, Optional logLines() As String = Nothing) As DalreZa.frm_Main
         CloseMain()
         Directory.CreateDirectory(DataFolder)
-        File.WriteAllLines(Path.Combine(DataFolder, "task.TSV"), taskLines)
-        File.WriteAllLines(Path.Combine(DataFolder, "log.TSV"), If(logLines, {}))
+        If taskLines IsNot Nothing Then File.WriteAllLines(Path.Combine(DataFolder, "task.TSV"), taskLines)
+        If logLines IsNot Nothing OrElse taskLines IsNot Nothing Then File.WriteAllLines(Path.Combine(DataFolder, "log.TSV"), If(logLines, {}))
         LastMain = MyProject.Forms.frm_Main
         LastMain.Show()
         Pump(500)
@@ -122,6 +122,26 @@ Public Module Ui
         If LastMain IsNot Nothing Then LastMain.NotifyIcon.Dispose()
         MyProject.Forms.frm_Main = Nothing
     End Sub
+
+    ''' <summary>
+    ''' Starts frm_Main and brings it back from the tray with its menu's 表示する, as a user does.
+    ''' </summary>
+    Public Function ShowMain(taskLines() As String, Optional logLines() As String = Nothing) As DalreZa.frm_Main
+        Dim main = StartMain(taskLines, logLines)
+        If Not main.Visible Then main.ContextMenu_Show_Dalreza.PerformClick()
+        Pump(200)
+        Return main
+    End Function
+
+    Public Function ReadTasks() As String()
+        Return File.ReadAllLines(Path.Combine(DataFolder, "task.TSV"))
+    End Function
+
+    ''' <summary>The lines that the stand-in programs recorded, each "name TAB arguments".</summary>
+    Public Function StubStarts() As String()
+        Dim file As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "stubs.log")
+        Return If(IO.File.Exists(file), IO.File.ReadAllLines(file), {})
+    End Function
 
     Public Function ReadLog() As String()
         Return File.ReadAllLines(Path.Combine(DataFolder, "log.TSV"))

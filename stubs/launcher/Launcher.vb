@@ -1,7 +1,6 @@
-' Stand-ins for programs that Windows has and this machine lacks, one program copied under
-' each name (see StubLauncher.vbproj): the system tools that tasks and the PC-information
-' buttons start, the desktop opener xdg-open that Mono hands URLs and mailto: links to, and
-' cmd, named by %ComSpec%, for "cmd /c wmic <class> List /Format > <file>".
+' Stand-ins for programs that this machine lacks, one program copied under each name (see
+' StubLauncher.vbproj): the desktop opener xdg-open, which records the URL or mailto: link
+' it is given, and cmd, named by %ComSpec%, for "cmd /c wmic <class> List /Format > <file>".
 ' Each start is recorded, one line "name<TAB>arguments", in stubs.log in the user's home.
 Imports System.Text.RegularExpressions
 
