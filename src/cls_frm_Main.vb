@@ -865,6 +865,8 @@ Public Class cls_frm_Main : Inherits frm_Main
   ''' example, "9" becomes "0900" and "14" becomes "1400".
   ''' </summary>
   Private Function fnc_hhmm(hour As String) As String
+    ' No hour gives "", which the weekly check reads as "weekday only".
+    If hour.Length = 0 Then Return ""
     If hour.Length = 1 Then
 
       hour = "0" & hour
