@@ -63,7 +63,8 @@ Public Class frm_Export
 
     End Sub
 
-    Private Sub cmb_YearMonth_TextChanged(sender As Object, e As EventArgs) Handles cmb_YearMonth.TextChanged
+    ' Mono raises no TextChanged when a DropDownList's choice changes, so the choice is handled too.
+    Private Sub cmb_YearMonth_TextChanged(sender As Object, e As EventArgs) Handles cmb_YearMonth.TextChanged, cmb_YearMonth.SelectedIndexChanged
         ' Item text is "yyyy年MM月": index 4 is 年 and the month is at 5-6. For example, "2024年03月"
         ' becomes "2024/03", the same layout the log dates are compared in.
         endYearMonth = cmb_YearMonth.Text.Substring(0, 4) & "/" & cmb_YearMonth.Text.Substring(5, 2)

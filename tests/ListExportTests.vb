@@ -1,0 +1,86 @@
+Imports DalreZa.My
+
+<Collection("UI")>
+Public Class ListExportTests
+
+    Private Shared Function LogLine(name As String, stamp As DateTime) As String
+        Return String.Join(vbTab, {name, "memo " & name, stamp.ToString("yyyy/MM/dd HH:mm:ss"), "起動：成功"})
+    End Function
+
+    <Fact>
+    Public Sub Log_list_and_task_list_show_every_row_and_column()
+        Ui.Run(Sub()
+                   Dim now = DateTime.Now
+                   Dim main = Ui.StartMain({Ui.TaskLine("winver.exe", 2, "memo", 6, "月", 28, "7"), Ui.TaskLine("msinfo32.exe", 11, "末日")},
+                                           {LogLine("b", now), LogLine("a", now.AddDays(-1))})
+                   main.Menu_Show_Log.PerformClick()
+                   Dim logList = MyProject.Forms.frm_Log
+                   Assert.Equal(2, logList.dgv_Log_Copied.RowCount)
+                   Assert.Equal("memo a", logList.dgv_Log_Copied(1, 1).Value)
+                   Assert.Equal("2 件", logList.lbl_Log_Count.Text)
+
+                   main.Menu_Show_Task.PerformClick()
+                   Dim taskList = MyProject.Forms.frm_Task
+                   Assert.Equal(29, taskList.dgv_Task_Copied.ColumnCount)
+                   For r As Integer = 0 To 1
+                       For c As Integer = 0 To 28
+                           Assert.Equal(main.dgv_Task(c, r).Value, taskList.dgv_Task_Copied(c, r).Value)
+                       Next
+                   Next
+                   Assert.Equal("7", taskList.dgv_Task_Copied(28, 0).Value)
+                   logList.Close()
+                   taskList.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Export_writes_each_format_up_to_the_chosen_month_and_deletes_what_it_exported()
+        Ui.Run(Sub()
+                   Dim now = DateTime.Now
+                   Dim lastMonth = now.AddMonths(-1)
+                   Dim main = Ui.StartMain({}, {LogLine("this-month", now), LogLine("last-month", lastMonth), LogLine("older", now.AddMonths(-3))})
+                   Dim folder = Path.Combine(Path.GetTempPath(), "export-" & Guid.NewGuid().ToString("N"))
+                   Directory.CreateDirectory(folder)
+                   MySettings.Default.Export_Folder = folder
+                   ' The folder dialog is answered OK with the folder it was opened on.
+                   Ui.OnDialog = Sub(f) f.DialogResult = DialogResult.OK
+
+                   Dim export = MyProject.Forms.frm_Export
+                   export.Show()
+                   Dim files As New Dictionary(Of String, String)
+                   For Each kind In {"CSV", "TSV", "XML", "HTML"}
+                       Select Case kind
+                           Case "CSV" : export.rbt_CSV.Checked = True
+                           Case "TSV" : export.rbt_TSV.Checked = True
+                           Case "XML" : export.rbt_XML.Checked = True
+                           Case "HTML" : export.rbt_HTML.Checked = True
+                       End Select
+                       export.cmb_YearMonth.SelectedIndex = export.cmb_YearMonth.Items.IndexOf(lastMonth.ToString("yyyy年MM月"))
+                       ' Do not open the file; delete the exported rows after the last format only.
+                       Ui.Answers.Enqueue(DialogResult.No)
+                       Ui.Answers.Enqueue(If(kind = "HTML", DialogResult.Yes, DialogResult.No))
+                       export.btn_Export.PerformClick()
+                       Dim written = Directory.GetFiles(folder).Single(Function(p) Not files.ContainsValue(p))
+                       files(kind) = written
+                       Dim text = File.ReadAllText(written)
+                       Assert.Contains("last-month", text)
+                       Assert.Contains("older", text)
+                       Assert.DoesNotContain("this-month", text)
+                   Next
+                   export.Close()
+
+                   Assert.EndsWith("DalreZaLog_Until_" & lastMonth.ToString("yyyy-MM") & ".csv", files("CSV"))
+                   Assert.Contains("""last-month""," & """memo last-month""", File.ReadAllText(files("CSV")))
+                   Assert.Contains("last-month" & vbTab, File.ReadAllText(files("TSV")).Replace("""", ""))
+                   Dim doc = System.Xml.Linq.XDocument.Load(files("XML"))
+                   Assert.Equal({"last-month", "older"}, doc.Root.Elements("Line").Select(Function(l) l.Element("Log_Object").Value).OrderBy(Function(v) v).ToArray())
+                   Assert.Equal(4, doc.Root.Elements("Line").First().Elements().Count())
+                   Assert.Contains("<td>older</td>", File.ReadAllText(files("HTML")))
+
+                   Assert.Contains(Ui.Messages, Function(m) m.Contains("削除：2 件"))
+                   Assert.Equal({"this-month"}, Ui.ReadLog().Select(Function(l) l.Split(ControlChars.Tab)(0)).ToArray())
+                   MySettings.Default.Export_Folder = ""
+               End Sub)
+    End Sub
+
+End Class
