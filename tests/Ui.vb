@@ -159,6 +159,12 @@ Public Class UiCollection
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Ui.Run(Sub()
+                   ' Every default instance that was made, the main form last.
+                   Dim forms = MyProject.Forms
+                   For Each field In forms.GetType().GetFields(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic)
+                       Dim f = TryCast(field.GetValue(forms), Form)
+                       If f IsNot Nothing AndAlso Not TypeOf f Is DalreZa.frm_Main Then f.Dispose()
+                   Next
                    Ui.CloseMain()
                End Sub)
     End Sub
