@@ -53,7 +53,11 @@ Public Class frm_WebBrowser
     Private Sub TrackBar_Browser_ValueChanged(sender As Object, e As EventArgs) Handles TrackBar_Browser.ValueChanged
         Dim webBrowser As Object, zoom
         ' ActiveX オブジェクトの取得
-        webBrowser = Me.WebBrowser1.ActiveXInstance
+        Try
+            webBrowser = Me.WebBrowser1.ActiveXInstance
+        Catch ex As NotSupportedException
+            ' Mono has no ActiveX, which is the same as no instance yet.
+        End Try
         ' ズーム率の取得(ネイティブコードなのでIntegerの代わりにObject型に格納)
         zoom = Me.TrackBar_Browser.Value
         ' ActiveXInstance stays Nothing until the control's native handle exists, so a slider
