@@ -118,8 +118,8 @@ Public Class cls_Info_OS_Hardware
     Public Sub prc_Store_dgv_Hardware()
         '7/29/2021
         prc_Prepare_Folder()
-        ' myRow is never reset, so a second call on the same instance continues from the last row
-        ' written.
+        ' myRow starts again for each filling, as the table is emptied each time the form loads.
+        myRow = 0
         prc_Get_Maker()
         prc_Get_Model()
         ' TextFileName is shared state: each write/read pair uses whatever was set just before it.

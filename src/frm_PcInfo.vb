@@ -110,6 +110,13 @@ Public Class frm_PcInfo
         End If
     End Sub
 
+    ''' <summary>
+    ''' Each opening starts from a new form: the tables are prepared for new grids.
+    ''' </summary>
+    Private Sub frm_PcInfo_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        Me.Dispose()
+    End Sub
+
     Private Sub btn_Close_Click(sender As Object, e As EventArgs)
         Me.Close()
     End Sub
