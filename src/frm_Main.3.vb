@@ -236,6 +236,13 @@ Partial Public Class frm_Main
 
         Me.Close()
 
+        ' Answered No: DalreZa goes on running, so its timers and events come back.
+        If Is_ContextMenu_Exit = False Then
+            prc_Timer_Start()
+            AddHandler Microsoft.Win32.SystemEvents.SessionEnding, AddressOf SystemEvents_SessionEnding
+            AddHandler Microsoft.Win32.SystemEvents.PowerModeChanged, AddressOf SystemEvents_PowerModeChanged
+        End If
+
     End Sub
 
 
