@@ -29,10 +29,10 @@ Public Class LicenceTests
                    order.cmb_UserBirthDD.Text = entries(3)
                    order.btn_Send.PerformClick()
                    Dim until = DateTime.Now.AddSeconds(10)
-                   Do Until Ui.StubStarts().Any(Function(l) l.StartsWith("xdg-open")) OrElse DateTime.Now > until
+                   Do Until Ui.StubStarts().Any(Function(l) l.StartsWith("xdg-open" & vbTab & "mailto:license@")) OrElse DateTime.Now > until
                        Ui.Pump(100)
                    Loop
-                   Dim mail = Uri.UnescapeDataString(Ui.StubStarts().Last(Function(l) l.StartsWith("xdg-open")).Split(ControlChars.Tab)(1))
+                   Dim mail = Uri.UnescapeDataString(Ui.StubStarts().Last(Function(l) l.StartsWith("xdg-open" & vbTab & "mailto:license@")).Split(ControlChars.Tab)(1))
                    Assert.StartsWith("mailto:license@vendor.example?subject=DalreZa ライセンス注文", mail)
                    For Each expected In {"山田 太郎", "taro@example.org", "5 月 10 日", "DalreZa Ver. 1.0.0.1215"}
                        Assert.Contains(expected, mail)

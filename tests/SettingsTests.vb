@@ -50,11 +50,14 @@ Public Class SettingsTests
         Ui.Run(Sub()
                    Dim main = Ui.ShowMain({})
                    Dim min = main.MinimumSize
+                   Dim font = main.pnl_Main.Font.Size
                    main.StatusStrip_Zoom_ON.PerformClick()
                    Assert.True(MySettings.Default.Is_Enable_Zoom)
-                   main.Size = New Size(min.Width * 3, min.Height * 3)
+                   Assert.Equal(New Size(min.Width * 2, min.Height * 2), main.MaximumSize)
+                   ' Growing the window scales its controls (prc_Coordinate_Size).
+                   main.Size = New Size(CInt(min.Width * 1.5), CInt(min.Height * 1.5))
                    Ui.Pump(200)
-                   Assert.Equal(New Size(min.Width * 2, min.Height * 2), main.Size)
+                   Assert.True(main.pnl_Main.Font.Size > font * 1.2)
 
                    main.StatusStrip_Zoom_OFF.PerformClick()
                    Ui.Pump(200)
