@@ -42,7 +42,6 @@ Partial Public Class frm_Main
         Call cls_DGV.prc_Decide_FileName()
         Call cls_DGV.prc_Store_dgv_Task()
         Call cls_frm_Main.prc_Create_cmb_FileName()
-        Call cls_DGV.prc_Get_dgv_Task()
         ' The license status is read only after the task grid is filled, so that the restriction
         ' below applies to the tasks already loaded.
         Call cls_Registry.prc_GetSet_License_Status()
@@ -59,6 +58,8 @@ Partial Public Class frm_Main
         Call cls_frm_Main.prc_Set_Combo_Day()
         Call cls_frm_Main.prc_Set_Combo_Hour()
         Call cls_frm_Main.prc_Set_Combo_Minutes()
+        ' The shown task's schedule is read once the controls are initialized, which clears them.
+        Call cls_DGV.prc_Get_dgv_Task()
         ' - color_set -
         Me.cmb_FileName.BackColor = Color.Cornsilk
         ' - Timer Start

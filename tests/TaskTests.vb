@@ -8,6 +8,10 @@ Public Class TaskTests
         Ui.Run(Sub()
                    Dim main = Ui.ShowMain({Ui.TaskLine("winver.exe", 2, "old")})
                    main.cmb_FileName.Text = "http://example.org/manual.html"
+                   main.chk_Daily_YN.Checked = True
+                   main.rbt_Daily_HourMinutes.Checked = True
+                   main.cmb_Daily_Hour.Text = "7"
+                   main.cmb_Daily_Minutes.Text = "30"
                    main.cmb_Weekly_DOW_1.Text = "月"
                    main.cmb_Weekly_Hour_1.Text = "9"
                    main.cmb_Monthly_Day_1.Text = "末日"
@@ -21,8 +25,9 @@ Public Class TaskTests
                    Assert.Equal(2, Ui.ReadTasks().Length)
 
                    main = Ui.StartMain(Nothing)
-                   main.cmb_FileName.SelectedIndex = 0
                    Assert.Equal("http://example.org/manual.html", main.cmb_FileName.Text)
+                   Assert.Equal({"True", "True", "7", "30"}, {main.chk_Daily_YN.Checked.ToString(), main.rbt_Daily_HourMinutes.Checked.ToString(),
+                                                                main.cmb_Daily_Hour.Text, main.cmb_Daily_Minutes.Text})
                    Assert.Equal({"月", "9", "末日", "12", "24", "manual"},
                                 {main.cmb_Weekly_DOW_1.Text, main.cmb_Weekly_Hour_1.Text, main.cmb_Monthly_Day_1.Text,
                                  main.cmb_Yearly_Month_1.Text, main.cmb_Yearly_Day_1.Text, main.txt_Memo.Text})
