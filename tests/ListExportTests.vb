@@ -34,6 +34,18 @@ Public Class ListExportTests
     End Sub
 
     <Fact>
+    Public Sub A_log_longer_than_log_max_offers_the_export_at_start()
+        Ui.Run(Sub()
+                   Dim lines = Enumerable.Range(0, 1001).Select(Function(i) LogLine("task " & i, DateTime.Now.AddMinutes(-i))).ToArray()
+                   Ui.Answers.Enqueue(DialogResult.Yes)
+                   Ui.StartMain({}, lines)
+                   Assert.Contains(Ui.Messages, Function(m) m.StartsWith("ログが 1,000 件を超えています。"))
+                   Assert.True(MyProject.Forms.frm_Export.Visible)
+                   MyProject.Forms.frm_Export.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Export_writes_each_format_up_to_the_chosen_month_and_deletes_what_it_exported()
         Ui.Run(Sub()
                    Dim now = DateTime.Now

@@ -73,6 +73,27 @@ Public Class TaskTests
         "入力にエラーがあります。" & vbCr & "月と日", "スケジュールが何も指定されていません"}
 
     <Fact>
+    Public Sub A_dropped_file_fills_the_file_name_box_and_dalreza_itself_is_refused()
+        Ui.Run(Sub()
+                   Dim main = Ui.ShowMain({})
+                   Dim drop = Sub(file As String)
+                                  Dim data As New DataObject(DataFormats.FileDrop, New String() {file})
+                                  Dim e As New DragEventArgs(data, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)
+                                  GetType(DalreZa.frm_Main).GetMethod("cmb_FileName_DragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main, {main.cmb_FileName, e})
+                              End Sub
+                   Dim tool = Path.Combine(Path.GetTempPath(), "tool.exe")
+                   File.WriteAllText(tool, "")
+                   drop(tool)
+                   Assert.Equal(tool, main.cmb_FileName.Text)
+                   Assert.True(main.btn_Exec_Test.Enabled)
+
+                   drop("/opt/DalreZa/DalreZa.exe")
+                   Assert.Contains("[DalreZa] 自身をスケジュール登録することはできません。 ", Ui.Messages)
+                   Assert.Equal(tool, main.cmb_FileName.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Input_check_shows_its_message_and_saves_nothing()
         Ui.Run(Sub()
                    Dim main = Ui.ShowMain({})
