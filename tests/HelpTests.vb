@@ -39,11 +39,7 @@ Public Class HelpTests
                    main.Menu_Help_SendMail.PerformClick()
                    Assert.Contains("お問い合わせの内容を入力してください。", Ui.Messages)
                    Assert.Equal(1, MyProject.Forms.frm_SendMail.ReturnCode)
-                   Dim until = DateTime.Now.AddSeconds(10)
-                   Do Until Ui.StubStarts().Any(Function(l) l.StartsWith("xdg-open" & vbTab & "mailto:support@")) OrElse DateTime.Now > until
-                       Ui.Pump(100)
-                   Loop
-                   Dim sent = Uri.UnescapeDataString(Ui.StubStarts().Last(Function(l) l.StartsWith("xdg-open" & vbTab & "mailto:support@")).Split(ControlChars.Tab)(1))
+                   Dim sent = Ui.OpenedLink("mailto:support@")
                    Assert.StartsWith("mailto:support@vendor.example?subject=[DalreZa] 質問&body=タスクが起動しません", sent)
                    Assert.Contains("DalreZa Ver. 1.0.0.1215", sent)
                End Sub)

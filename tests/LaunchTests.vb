@@ -35,10 +35,7 @@ Public Class LaunchTests
                    Dim tick = GetType(Timer).GetMethod("OnTick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
 
                    tick.Invoke(main.Timer_Launch, {EventArgs.Empty})
-                   Dim until = DateTime.Now.AddSeconds(10)
-                   Do Until File.Exists(marker) OrElse DateTime.Now > until
-                       Ui.Pump(100)
-                   Loop
+                   Ui.WaitUntil(Function() File.Exists(marker))
                    tick.Invoke(main.Timer_Launch, {EventArgs.Empty})
                    Ui.Pump(500)
 

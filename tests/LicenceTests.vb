@@ -28,11 +28,7 @@ Public Class LicenceTests
                    order.cmb_UserBirthMM.Text = entries(2)
                    order.cmb_UserBirthDD.Text = entries(3)
                    order.btn_Send.PerformClick()
-                   Dim until = DateTime.Now.AddSeconds(10)
-                   Do Until Ui.StubStarts().Any(Function(l) l.StartsWith("xdg-open" & vbTab & "mailto:license@")) OrElse DateTime.Now > until
-                       Ui.Pump(100)
-                   Loop
-                   Dim mail = Uri.UnescapeDataString(Ui.StubStarts().Last(Function(l) l.StartsWith("xdg-open" & vbTab & "mailto:license@")).Split(ControlChars.Tab)(1))
+                   Dim mail = Ui.OpenedLink("mailto:license@")
                    Assert.StartsWith("mailto:license@vendor.example?subject=DalreZa ライセンス注文", mail)
                    For Each expected In {"山田 太郎", "taro@example.org", "5 月 10 日", "DalreZa Ver. 1.0.0.1215"}
                        Assert.Contains(expected, mail)

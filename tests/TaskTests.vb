@@ -143,10 +143,7 @@ Public Class TaskTests
                    Dim main = Ui.ShowMain({Ui.TaskLine(script, 6, "月"), Ui.TaskLine("winver.exe", 6, "火")})
 
                    main.btn_Exec_Test.PerformClick()
-                   Dim until = DateTime.Now.AddSeconds(10)
-                   Do Until File.Exists(marker) OrElse DateTime.Now > until
-                       Ui.Pump(100)
-                   Loop
+                   Ui.WaitUntil(Function() File.Exists(marker))
                    Assert.True(File.Exists(marker))
 
                    main.btn_Delete_Task.PerformClick()

@@ -75,6 +75,21 @@ Public Module Ui
         Loop While DateTime.Now < until
     End Sub
 
+    '''<summary>Pumps until the condition holds, ten seconds at most.</summary>
+    Public Sub WaitUntil(condition As Func(Of Boolean))
+        Dim until = DateTime.Now.AddSeconds(10)
+        Do Until condition() OrElse DateTime.Now > until
+            Pump(100)
+        Loop
+    End Sub
+
+    '''<summary>The last link, unescaped, that the stand-in opener was given and that starts so.</summary>
+    Public Function OpenedLink(start As String) As String
+        Dim line = "xdg-open" & vbTab & start
+        WaitUntil(Function() StubStarts().Any(Function(l) l.StartsWith(line)))
+        Return Uri.UnescapeDataString(StubStarts().Last(Function(l) l.StartsWith(line)).Split(ControlChars.Tab)(1))
+    End Function
+
     Public ReadOnly Property DataFolder As String
         Get
             Return Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "AppData", "Local", "DalreZa")
