@@ -87,19 +87,22 @@ Public Class cls_Function
     End Function
 
 
-    ' Hand a mail to the user's mail program (the same opener as URL tasks)
-    Public Sub prc_Send_MailTo(prmAddress As String, prmSubject As String, prmBody As String)
-        Dim mailTo As String = "mailto:" & prmAddress &
-                               "?subject=" & Uri.EscapeDataString(prmSubject) &
-                               "&body=" & Uri.EscapeDataString(prmBody)
+    ' Open a URL or a mailto: link with the desktop's opener, as the shell does; True if it started
+    Public Function fnc_Open_URL(prmURL As String) As Boolean
         Try
-            Process.Start(mailTo)
+            Return Process.Start(prmURL) IsNot Nothing
         Catch ex As System.ComponentModel.Win32Exception
             ' Mono finds the desktop's opener but does not start it, so it is started here.
-            Process.Start(New ProcessStartInfo("xdg-open", """" & mailTo & """") With {.UseShellExecute = False})
+            Return Process.Start(New ProcessStartInfo("xdg-open", """" & prmURL & """") With {.UseShellExecute = False}) IsNot Nothing
         End Try
-    End Sub
+    End Function
 
+    ' Hand a mail to the user's mail program
+    Public Sub prc_Send_MailTo(prmAddress As String, prmSubject As String, prmBody As String)
+        fnc_Open_URL("mailto:" & prmAddress &
+                     "?subject=" & Uri.EscapeDataString(prmSubject) &
+                     "&body=" & Uri.EscapeDataString(prmBody))
+    End Sub
 
     ' Check Month
     Public Function fnc_IsValid_Month(month As String) As Boolean

@@ -781,7 +781,7 @@ Public Class cls_frm_Main : Inherits frm_Main
 
       If cls_Function.fnc_is_URL(prmFileName) Then
         Proc.StartInfo.FileName = prmFileName
-        If Proc.Start() Then '起動に成功
+        If cls_Function.fnc_Open_URL(prmFileName) Then '起動に成功
           If frm_Main.Is_Exec_Test = False Then
             frm_Main.prc_Insert_dgv_Log_Row(prmFileName, prmMemo, "起動 URL")
             Exit Sub

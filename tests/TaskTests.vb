@@ -185,12 +185,14 @@ Public Class TaskTests
     End Sub
 
     <Fact>
-    Public Sub Url_check_reads_its_argument_not_the_file_name_box()
+    Public Sub Scheduled_url_start_is_judged_by_the_task_not_the_file_name_box()
         Ui.Run(Sub()
-                   Dim main = Ui.ShowMain({})
+                   Dim main = Ui.ShowMain({Ui.TaskLine("http://example.org/due", 3, "○")})
                    main.cmb_FileName.Text = ""
-                   Assert.True(MyProject.Forms.cls_Function.fnc_is_URL("http://example.org/due"))
-                   Assert.False(MyProject.Forms.cls_Function.fnc_is_URL("/usr/bin/tool"))
+                   MyProject.Forms.cls_frm_Main.prc_Launch_Application()
+
+                   Assert.Equal("起動 URL", Ui.ReadLog()(0).Split(ControlChars.Tab)(3))
+                   Assert.Equal("http://example.org/due", Ui.OpenedLink("http://example.org/due"))
                End Sub)
     End Sub
 
