@@ -87,21 +87,22 @@ Public Class cls_Function
     End Function
 
 
-    ' Open a URL or a mailto: link with the desktop's opener, as the shell does; True if it started
-    Public Function fnc_Open_URL(prmURL As String) As Boolean
+    ' Open a file, a URL or a mailto: link with the desktop's opener, as the shell does; True if it started
+    Public Function fnc_Open_File_or_URL(prmURL As String) As Boolean
         Try
             Return Process.Start(prmURL) IsNot Nothing
         Catch ex As System.ComponentModel.Win32Exception
-            ' Mono finds the desktop's opener but does not start it, so it is started here.
-            Return Process.Start(New ProcessStartInfo("xdg-open", """" & prmURL & """") With {.UseShellExecute = False}) IsNot Nothing
+            ' Mono finds the desktop's opener but does not start it, and refuses a file without its
+            ' run bit (a document), so the opener is started here, with a path it can open.
+            Return Process.Start(New ProcessStartInfo("xdg-open", """" & prmURL.Replace("\", "/") & """") With {.UseShellExecute = False}) IsNot Nothing
         End Try
     End Function
 
     ' Hand a mail to the user's mail program
     Public Sub prc_Send_MailTo(prmAddress As String, prmSubject As String, prmBody As String)
-        fnc_Open_URL("mailto:" & prmAddress &
-                     "?subject=" & Uri.EscapeDataString(prmSubject) &
-                     "&body=" & Uri.EscapeDataString(prmBody))
+        fnc_Open_File_or_URL("mailto:" & prmAddress &
+                             "?subject=" & Uri.EscapeDataString(prmSubject) &
+                             "&body=" & Uri.EscapeDataString(prmBody))
     End Sub
 
     ' Check Month

@@ -781,7 +781,7 @@ Public Class cls_frm_Main : Inherits frm_Main
 
       If cls_Function.fnc_is_URL(prmFileName) Then
         Proc.StartInfo.FileName = prmFileName
-        If cls_Function.fnc_Open_URL(prmFileName) Then '起動に成功
+        If cls_Function.fnc_Open_File_or_URL(prmFileName) Then '起動に成功
           If frm_Main.Is_Exec_Test = False Then
             frm_Main.prc_Insert_dgv_Log_Row(prmFileName, prmMemo, "起動 URL")
             Exit Sub
@@ -821,8 +821,9 @@ Public Class cls_frm_Main : Inherits frm_Main
       End Select
 
       ' Process.Start returns False when no new process is started, for example when an existing
-      ' one is reused. This is logged as a duplicate launch.
-      If Proc.Start() Then
+      ' one is reused. This is logged as a duplicate launch. A file that exists opens as a document
+      ' does, through the desktop's opener when Mono's shell-execute refuses it.
+      If If(File.Exists(prmFileName), cls_Function.fnc_Open_File_or_URL(prmFileName), Proc.Start()) Then
         If frm_Main.Is_Exec_Test = False Then
           frm_Main.prc_Insert_dgv_Log_Row(prmFileName, prmMemo, "起動：成功")
           Exit Sub

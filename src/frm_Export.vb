@@ -63,8 +63,9 @@ Public Class frm_Export
 
     End Sub
 
-    ' Mono raises no TextChanged when a DropDownList's choice changes, so the choice is handled too.
-    Private Sub cmb_YearMonth_TextChanged(sender As Object, e As EventArgs) Handles cmb_YearMonth.TextChanged, cmb_YearMonth.SelectedIndexChanged
+    ' Mono raises no TextChanged when a DropDownList's choice changes, so the user's choice is handled
+    ' too (SelectionChangeCommitted, which the clearing of the list does not raise).
+    Private Sub cmb_YearMonth_TextChanged(sender As Object, e As EventArgs) Handles cmb_YearMonth.TextChanged, cmb_YearMonth.SelectionChangeCommitted
         ' Item text is "yyyy年MM月": index 4 is 年 and the month is at 5-6. For example, "2024年03月"
         ' becomes "2024/03", the same layout the log dates are compared in.
         endYearMonth = cmb_YearMonth.Text.Substring(0, 4) & "/" & cmb_YearMonth.Text.Substring(5, 2)
@@ -392,7 +393,7 @@ Public Class frm_Export
 
             ' Starting a document path opens it with its associated application.
             Process1.StartInfo.FileName = ExportFileName
-            Process1.Start()
+            cls_Function.fnc_Open_File_or_URL(Process1.StartInfo.FileName)
 
         End If
 

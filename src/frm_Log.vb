@@ -7,7 +7,11 @@ Public Class frm_Log
     ''' </summary>
     Public Is_frmLog_Opened As Boolean
 
-    Private Sub frm_Log_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    ''' <summary>
+    ''' 表示されるたびに（エクスポート画面から戻ったときも）今のログで一覧を作り直す
+    ''' </summary>
+    Private Sub frm_Log_VisibleChanged(sender As Object, e As EventArgs) Handles MyBase.VisibleChanged
+        If Not Visible Then Exit Sub
 
         '----- Log
         Call cls_DGV.prc_Prepare_dgv_Log_Copied()

@@ -45,6 +45,12 @@ Public Class ListExportTests
                End Sub)
     End Sub
 
+    ''' <summary>Chooses the month in the export's list as a user does, with the mouse.</summary>
+    Private Shared Sub ChooseMonth(export As DalreZa.frm_Export, month As DateTime)
+        export.cmb_YearMonth.SelectedIndex = export.cmb_YearMonth.Items.IndexOf(month.ToString("yyyy年MM月"))
+        GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(export.cmb_YearMonth, {EventArgs.Empty})
+    End Sub
+
     <Fact>
     Public Sub Export_writes_each_format_up_to_the_chosen_month_and_deletes_what_it_exported()
         Ui.Run(Sub()
@@ -67,12 +73,13 @@ Public Class ListExportTests
                            Case "XML" : export.rbt_XML.Checked = True
                            Case "HTML" : export.rbt_HTML.Checked = True
                        End Select
-                       export.cmb_YearMonth.SelectedIndex = export.cmb_YearMonth.Items.IndexOf(lastMonth.ToString("yyyy年MM月"))
-                       ' Do not open the file; delete the exported rows after the last format only.
-                       Ui.Answers.Enqueue(DialogResult.No)
+                       ChooseMonth(export, lastMonth)
+                       ' Open the last format's file only; delete no exported rows yet.
                        Ui.Answers.Enqueue(If(kind = "HTML", DialogResult.Yes, DialogResult.No))
+                       Ui.Answers.Enqueue(DialogResult.No)
                        export.btn_Export.PerformClick()
                        Dim written = Directory.GetFiles(folder).Single(Function(p) Not files.ContainsValue(p))
+                       If kind = "HTML" Then Assert.Equal(written, Ui.OpenedLink(folder))
                        files(kind) = written
                        Dim text = File.ReadAllText(written)
                        Assert.Contains("last-month", text)
@@ -80,6 +87,8 @@ Public Class ListExportTests
                        Assert.DoesNotContain("this-month", text)
                    Next
                    export.Close()
+                   ' The opened file was followed by the question about deleting the exported rows.
+                   Assert.StartsWith("エクスポート済みのログ", Ui.Messages(Ui.Messages.FindLastIndex(Function(m) m.EndsWith("ファイルを開きますか？")) + 1))
 
                    Assert.EndsWith("DalreZaLog_Until_" & lastMonth.ToString("yyyy-MM") & ".csv", files("CSV"))
                    Assert.Contains("""last-month""," & """memo last-month""", File.ReadAllText(files("CSV")))
@@ -88,6 +97,41 @@ Public Class ListExportTests
                    Assert.Equal({"last-month", "older"}, doc.Root.Elements("Line").Select(Function(l) l.Element("Log_Object").Value).OrderBy(Function(v) v).ToArray())
                    Assert.Equal(4, doc.Root.Elements("Line").First().Elements().Count())
                    Assert.Contains("<td>older</td>", File.ReadAllText(files("HTML")))
+
+                   ' From the log list, then twice from the menu: the same dialog offers all 12
+                   ' months each time, and the list shows the log as it is after the delete.
+                   Dim offered As New List(Of Integer)
+                   Dim handled As Boolean
+                   Ui.OnDialog = Sub(f)
+                                     Dim dialog = TryCast(f, DalreZa.frm_Export)
+                                     If dialog Is Nothing Then
+                                         f.DialogResult = DialogResult.OK
+                                     ElseIf dialog.Visible AndAlso Not handled Then
+                                         handled = True
+                                         offered.Add(dialog.cmb_YearMonth.Items.Count)
+                                         ' Out of the watcher's tick, so that it answers the dialogs that follow.
+                                         dialog.BeginInvoke(New MethodInvoker(Sub()
+                                                                                  ChooseMonth(dialog, lastMonth)
+                                                                                  If offered.Count = 1 Then dialog.btn_Export.PerformClick()
+                                                                                  dialog.Close()
+                                                                              End Sub))
+                                     End If
+                                 End Sub
+                   main.Menu_Show_Log.PerformClick()
+                   Dim logList = MyProject.Forms.frm_Log
+                   Ui.Answers.Enqueue(DialogResult.No)
+                   Ui.Answers.Enqueue(DialogResult.Yes)
+                   logList.btn_Export.PerformClick()
+                   Assert.True(logList.Visible)
+                   Assert.Equal(Ui.ReadLog().Length, logList.dgv_Log_Copied.RowCount)
+                   Assert.Equal("memo this-month", logList.dgv_Log_Copied(1, 0).Value)
+                   Assert.Equal("1 件", logList.lbl_Log_Count.Text)
+                   For Each time In {2, 3}
+                       handled = False
+                       main.Menu_Export_Log.PerformClick()
+                   Next
+                   Assert.Equal({12, 12, 12}, offered.ToArray())
+                   logList.Close()
 
                    Assert.Contains(Ui.Messages, Function(m) m.Contains("削除：2 件"))
                    Assert.Equal({"this-month"}, Ui.ReadLog().Select(Function(l) l.Split(ControlChars.Tab)(0)).ToArray())

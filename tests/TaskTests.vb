@@ -196,4 +196,18 @@ Public Class TaskTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub Scheduled_start_of_a_document_hands_it_to_the_desktop_opener()
+        Ui.Run(Sub()
+                   Dim document As String = Path.Combine(Ui.DataFolder, "notes.txt")
+                   Directory.CreateDirectory(Ui.DataFolder)
+                   File.WriteAllText(document, "notes")
+                   Ui.ShowMain({Ui.TaskLine(document, 3, "○")})
+                   MyProject.Forms.cls_frm_Main.prc_Launch_Application()
+
+                   Assert.Equal(document, Ui.OpenedLink(document))
+                   Assert.Equal("起動：成功", Ui.ReadLog()(0).Split(ControlChars.Tab)(3))
+               End Sub)
+    End Sub
+
 End Class

@@ -1,5 +1,5 @@
 ' Stand-ins for programs that this machine lacks, one program copied under each name (see
-' StubLauncher.vbproj): the desktop opener xdg-open, which records the URL or mailto: link
+' StubLauncher.vbproj): the desktop opener xdg-open, which records the file, URL or mailto: link
 ' it is given, and cmd, named by %ComSpec%, for "cmd /c wmic <class> List /Format > <file>".
 ' Each start is recorded, one line "name<TAB>arguments", in stubs.log in the user's home.
 Imports System.Text.RegularExpressions
