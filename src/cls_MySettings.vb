@@ -140,11 +140,11 @@ Public Class cls_MySettings
             Else
                 .chk_Launch_by_Battery.Checked = False
                 .cmb_Battery_Threshold.Enabled = False
-                .cmb_Battery_Threshold.Text = ""
+                .cmb_Battery_Threshold.SelectedIndex = -1   '選択のみのリスト：Mono は Text = "" では空にしない
             End If
 
             If My.Settings.Battery_Threshold = 0 Then
-                .cmb_Battery_Threshold.Text = ""
+                .cmb_Battery_Threshold.SelectedIndex = -1
             Else
                 .cmb_Battery_Threshold.Text = My.Settings.Battery_Threshold
             End If

@@ -71,6 +71,7 @@ Partial Class frm_Settings
         '
         'cmb_Check_Interval
         '
+        Me.cmb_Check_Interval.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmb_Check_Interval.Items.AddRange(New Object() {"10", "20", "30", "60"})
         Me.cmb_Check_Interval.Location = New System.Drawing.Point(130, 26)
         Me.cmb_Check_Interval.Name = "cmb_Check_Interval"
@@ -109,6 +110,7 @@ Partial Class frm_Settings
         '
         'cmb_Battery_Threshold
         '
+        Me.cmb_Battery_Threshold.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmb_Battery_Threshold.Items.AddRange(New Object() {"10", "20", "30", "40", "50", "60", "70", "80", "90"})
         Me.cmb_Battery_Threshold.Location = New System.Drawing.Point(300, 116)
         Me.cmb_Battery_Threshold.Name = "cmb_Battery_Threshold"

@@ -9,11 +9,17 @@ Public Class SettingsTests
                    Dim main = Ui.ShowMain({})
                    MySettings.Default.Check_Interval = 10
                    MySettings.Default.Is_Launch_by_Battery = False
-                   Dim seenThreshold As Boolean = True
+                   Dim shown As New List(Of String)
                    Ui.OnDialog = Sub(f)
                                      Dim settings = TryCast(f, DalreZa.frm_Settings)
                                      If settings Is Nothing OrElse Not settings.Visible Then Return
-                                     seenThreshold = settings.cmb_Battery_Threshold.Enabled
+                                     ' The interval offers only its list: a typed value is not taken.
+                                     settings.cmb_Check_Interval.Text = "-5"
+                                     shown.Add(settings.cmb_Check_Interval.Text & "|" & settings.cmb_Battery_Threshold.Text & "|" & settings.cmb_Battery_Threshold.Enabled)
+                                     If shown.Count = 2 Then
+                                         settings.Close()
+                                         Return
+                                     End If
                                      settings.cmb_Check_Interval.Text = "30"
                                      settings.chk_Launch_after_FixedTime.Checked = True
                                      settings.chk_Is_Write_Log_DalreZa.Checked = True
@@ -23,8 +29,6 @@ Public Class SettingsTests
                                  End Sub
                    main.Menu_Option_Settings.PerformClick()
 
-                   ' The threshold was offered only once starting on battery was on.
-                   Assert.False(seenThreshold)
                    Assert.Equal({"30", "True", "True", "True", "50"},
                                 {MySettings.Default.Check_Interval.ToString(), MySettings.Default.Is_Launch_after_FixedTime.ToString(),
                                  MySettings.Default.Is_Write_Log_DalreZa.ToString(), MySettings.Default.Is_Launch_by_Battery.ToString(),
@@ -41,7 +45,12 @@ Public Class SettingsTests
                    MySettings.Default.Is_Launch_after_FixedTime = False
                    MySettings.Default.Is_Write_Log_DalreZa = False
                    MySettings.Default.Is_Launch_by_Battery = False
+                   MySettings.Default.Battery_Threshold = 0
                    MySettings.Default.Save()
+                   ' Opened again: the saved values, and no threshold while starting on battery is off
+                   ' (offered only once it is on).
+                   main.Menu_Option_Settings.PerformClick()
+                   Assert.Equal({"10||False", "10||False"}, shown.ToArray())
                End Sub)
     End Sub
 
