@@ -45,7 +45,7 @@ Public Class cls_Usage
 
     Public Sub prc_RAM_Usage()
 
-        Dim pc As New System.Diagnostics.PerformanceCounter("Memory", "Available KBytes")
+        Dim pc As New PerformanceCounter("Memory", "Available KBytes")
 
         If pc IsNot Nothing Then
 

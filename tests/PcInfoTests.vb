@@ -66,4 +66,34 @@ Public Class PcInfoTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub Ram_usage_comes_from_the_available_memory_of_this_machine()
+        Ui.Run(Sub()
+                   Dim main = Ui.ShowMain({})
+                   Dim usage = MyProject.Forms.cls_Usage
+                   Dim bar As Bitmap = Nothing
+                   DalreZa.PerformanceCounter.MemInfoFile = Path.GetTempFileName()
+                   Ui.OnDialog = Sub(f)
+                                     Dim info = TryCast(f, DalreZa.frm_PcInfo)
+                                     If info Is Nothing OrElse Not info.Visible OrElse bar IsNot Nothing Then Return
+                                     ' A quarter of the memory available: 75% used.
+                                     File.WriteAllText(DalreZa.PerformanceCounter.MemInfoFile, "MemTotal:  " & usage.TotalMemory & " kB" & vbLf &
+                                                       "MemAvailable:  " & usage.TotalMemory \ 4 & " kB" & vbLf)
+                                     usage.prc_RAM_Usage()
+                                     bar = CType(info.dgv_Hardware(3, usage.RowMemory).Value, Bitmap)
+                                     info.Close()
+                                 End Sub
+                   main.Menu_Option_PCInfo.PerformClick()
+                   DalreZa.PerformanceCounter.MemInfoFile = "/proc/meminfo"
+
+                   ' The cell shows "75%" as the program writes it (its bar image is a blank placeholder).
+                   Dim expected As New Bitmap(bar.Width, bar.Height)
+                   Using g = Graphics.FromImage(expected)
+                       g.DrawString("75%", New Font("Times New Roman", 11), Brushes.White, 5, 4)
+                   End Using
+                   Dim pixels = Function(b As Bitmap) Enumerable.Range(0, b.Width * b.Height).Select(Function(i) b.GetPixel(i Mod b.Width, i \ b.Width).ToArgb()).ToArray()
+                   Assert.Equal(pixels(expected), pixels(bar))
+               End Sub)
+    End Sub
+
 End Class
