@@ -42,14 +42,19 @@ Public Class TrayTests
                        Assert.False(main.IsDisposed)
                        Assert.True(main.Timer_Launch.Enabled)
 
-                       ' Answered Yes: the window's place is saved, the exit logged, and it ends.
+                       ' Started again, in the tray, and answered Yes there: the place of a minimised
+                       ' window is saved, the exit logged, and it ends with its tray icon.
+                       main = Ui.StartMain({Ui.TaskLine("winver.exe", 6, "月")})
+                       Assert.False(main.Visible)
                        MySettings.Default.frmMain_Location = New Point(0, 0)
-                       main.Location = New Point(150, 120)
+                       Dim iconDisposed As Boolean = False
+                       AddHandler main.NotifyIcon.Disposed, Sub() iconDisposed = True
                        Ui.Answers.Enqueue(DialogResult.Yes)
                        main.ContextMenu_Exit_Dalreza.PerformClick()
-                       Assert.True(main.IsDisposed OrElse Not main.Visible)
+                       Assert.True(main.IsDisposed)
+                       Assert.True(iconDisposed)
                        Assert.Equal({"DalreZa 終了（by User）", "DalreZa 終了"}, LogResults().Take(2).ToArray())
-                       Assert.Equal(New Point(150, 120), MySettings.Default.frmMain_Location)
+                       Assert.Equal(New Point(100, 100), MySettings.Default.frmMain_Location)
                    Finally
                        MySettings.Default.Is_Write_Log_DalreZa = False
                    End Try

@@ -122,19 +122,16 @@ Public Module Ui
         Directory.CreateDirectory(DataFolder)
         If taskLines IsNot Nothing Then File.WriteAllLines(Path.Combine(DataFolder, "task.TSV"), taskLines)
         If logLines IsNot Nothing OrElse taskLines IsNot Nothing Then File.WriteAllLines(Path.Combine(DataFolder, "log.TSV"), If(logLines, {}))
-        LastMain = MyProject.Forms.frm_Main
-        LastMain.Show()
+        Dim main = MyProject.Forms.frm_Main
+        main.Show()
         Pump(500)
-        Return LastMain
+        Return main
     End Function
 
-    Private LastMain As DalreZa.frm_Main
-
     ''' <summary>
-    ''' Disposes the running frm_Main; its tray icon first, which the form does not dispose.
+    ''' Disposes the running frm_Main, and with it its tray icon.
     ''' </summary>
     Public Sub CloseMain()
-        If LastMain IsNot Nothing Then LastMain.NotifyIcon.Dispose()
         MyProject.Forms.frm_Main = Nothing
     End Sub
 
