@@ -35,6 +35,7 @@ Public Class LinkForm_PcInfo
     End Structure
 
     Private Declare Ansi Function SHGetFileInfo Lib "shell32.dll" (ByVal pszPath As String, ByVal dwFileAttributes As Integer, ByRef psfi As SHFILEINFO, ByVal cbFileInfo As Integer, ByVal uFlags As Integer) As IntPtr
+    Private Declare Function DestroyIcon Lib "user32.dll" (ByVal hIcon As IntPtr) As Boolean
     ''' <summary>
     ''' SHGFI_LARGEICON is zero, so SHGFI_ICON alone requests the large icon.
     ''' </summary>
@@ -205,6 +206,8 @@ Public Class LinkForm_PcInfo
         If Not hImg.Equals(IntPtr.Zero) Then    'Error check
             hIcon = Icon.FromHandle(objFI.hIcon)
             pct_App_Icon.BackgroundImage = hIcon.ToBitmap
+            hIcon.Dispose()
+            DestroyIcon(objFI.hIcon)
         End If
 
     End Sub
@@ -266,7 +269,7 @@ Public Class LinkForm_PcInfo
             dgv_OS(1, 1).Value = strVersion & "  (Build " & strBuild & ")"
 
             ' CSDVersion is null when no service pack is installed, and "-" is shown instead.
-            If IsDBNull(objOSInfo("CSDVersion")) = True Then
+            If IsDBNull(objOSInfo("CSDVersion")) = True OrElse objOSInfo("CSDVersion") Is Nothing Then
                 dgv_OS(1, 2).Value = "-"
             Else
                 dgv_OS(1, 2).Value = objOSInfo("CSDVersion")
@@ -402,7 +405,7 @@ Public Class LinkForm_PcInfo
         '------------------------------------------------------
         Call prc_Get_ScreenResolution()
 
-        ' At most three screens are listed, numbered [1] to [3] in Screen.AllScreens order.
+        ' At most three screens are listed: [1] the primary, then [2] and [3] in Screen.AllScreens order.
         dgv_Hardware(1, 6).Value = "[1] " & CStr(PrimaryWidth) & " x " & CStr(PrimaryHeight)
         If MonitorCount > 1 Then
             dgv_Hardware(1, 6).Value = dgv_Hardware(1, 6).Value.ToString & "  [2] " & CStr(SecondaryWidth) & " x " & CStr(SecondaryHeight)
@@ -446,7 +449,7 @@ Public Class LinkForm_PcInfo
         dgv_Hardware(1, 4).Value = ""
 
         For Each objMO As ManagementObject In oManagementCollection
-            If IsDBNull(objMO("Description")) = True Then
+            If IsDBNull(objMO("Description")) = True OrElse objMO("Description") Is Nothing Then
             Else
                 strDrive(intIndx) = "[" & intIndx + 1 & "] " & objMO("Description").ToString & "  "
                 dgv_Hardware(1, 4).Value = dgv_Hardware(1, 4).Value.ToString & strDrive(intIndx)
@@ -469,14 +472,15 @@ Public Class LinkForm_PcInfo
         '複数モニタの数の取得
         Dim screens() As Screen = Screen.AllScreens
         MonitorCount = screens.Length
+        ' The primary screen first, so the others follow it.
+        screens = {Screen.PrimaryScreen}.Concat(screens.Where(Function(s) Not s.Primary)).ToArray()
 
-        ' Only counts of exactly 2 or 3 fill the extra sizes. Any other count leaves them at the
-        ' zeros set above.
+        ' A count of 2 fills the second size, and 3 or more the second and third.
         Select Case MonitorCount
             Case 2
                 SecondaryWidth = screens(1).Bounds.Width
                 SecondaryHeight = screens(1).Bounds.Height
-            Case 3
+            Case Is >= 3
                 SecondaryWidth = screens(1).Bounds.Width
                 SecondaryHeight = screens(1).Bounds.Height
                 ThirdWidth = screens(2).Bounds.Width

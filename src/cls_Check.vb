@@ -11,7 +11,7 @@ Public Class cls_Check : Inherits frm_Main
     Public Sub prc_Check_Daily_Hour()
         ' A blank hour leaves Is_Input_OK unchanged, so the value set earlier stands.
         If frm_Main.cmb_Daily_Hour.Text.Length > 0 Then
-            If CInt(frm_Main.cmb_Daily_Hour.Text) >= 0 And CInt(frm_Main.cmb_Daily_Hour.Text) <= 23 Then
+            If IsNumeric(frm_Main.cmb_Daily_Hour.Text) AndAlso CInt(frm_Main.cmb_Daily_Hour.Text) >= 0 AndAlso CInt(frm_Main.cmb_Daily_Hour.Text) <= 23 Then
                 frm_Main.Is_Input_OK = True
             Else
                 frm_Main.Is_Input_OK = False
@@ -23,7 +23,7 @@ Public Class cls_Check : Inherits frm_Main
 
     Public Sub prc_Check_Daily_Minutes()
         If frm_Main.cmb_Daily_Minutes.Text.Length > 0 Then
-            If CInt(frm_Main.cmb_Daily_Minutes.Text) >= 0 And CInt(frm_Main.cmb_Daily_Minutes.Text) <= 59 Then
+            If IsNumeric(frm_Main.cmb_Daily_Minutes.Text) AndAlso CInt(frm_Main.cmb_Daily_Minutes.Text) >= 0 AndAlso CInt(frm_Main.cmb_Daily_Minutes.Text) <= 59 Then
                 frm_Main.Is_Input_OK = True
             Else
                 frm_Main.Is_Input_OK = False
@@ -42,13 +42,13 @@ Public Class cls_Check : Inherits frm_Main
         If strDay.Length = 0 Then
             frm_Main.Is_Input_OK = True
         Else
-            ' "末日" has to be tested before CInt, because CInt would throw on that text.
+            ' "末日" is accepted before the number test below.
             If strDay = "末日" Then
                 frm_Main.Is_Input_OK = True
                 Exit Sub
             End If
-            ' Text that is not numeric makes CInt throw rather than reach the message below.
-            If CInt(strDay) >= 1 And CInt(strDay) <= 31 Then
+            ' Text that is not numeric gets the message below.
+            If IsNumeric(strDay) AndAlso CInt(strDay) >= 1 AndAlso CInt(strDay) <= 31 Then
                 frm_Main.Is_Input_OK = True
             Else
                 frm_Main.Is_Input_OK = False
@@ -67,21 +67,21 @@ Public Class cls_Check : Inherits frm_Main
 
         With frm_Main
             If .cmb_Monthly_Week_N_1.Text.Length > 0 Then
-                If CInt(.cmb_Monthly_Week_N_1.Text) < 1 Or _
+                If Not IsNumeric(.cmb_Monthly_Week_N_1.Text) OrElse CInt(.cmb_Monthly_Week_N_1.Text) < 1 OrElse _
                     CInt(.cmb_Monthly_Week_N_1.Text) > 5 Then
                     .Is_Input_OK = False
                 End If
             End If
 
             If .cmb_Monthly_Week_N_2.Text.Length > 0 Then
-                If CInt(.cmb_Monthly_Week_N_2.Text) < 1 Or _
+                If Not IsNumeric(.cmb_Monthly_Week_N_2.Text) OrElse CInt(.cmb_Monthly_Week_N_2.Text) < 1 OrElse _
                     CInt(.cmb_Monthly_Week_N_2.Text) > 5 Then
                     .Is_Input_OK = False
                 End If
             End If
 
             If .cmb_Monthly_Week_N_3.Text.Length > 0 Then
-                If CInt(.cmb_Monthly_Week_N_3.Text) < 1 Or _
+                If Not IsNumeric(.cmb_Monthly_Week_N_3.Text) OrElse CInt(.cmb_Monthly_Week_N_3.Text) < 1 OrElse _
                     CInt(.cmb_Monthly_Week_N_3.Text) > 5 Then
                     .Is_Input_OK = False
                 End If
@@ -134,21 +134,21 @@ Public Class cls_Check : Inherits frm_Main
 
         With frm_Main
             If .cmb_Yearly_Month_1.Text.Length > 0 Then
-                If CInt(.cmb_Yearly_Month_1.Text) < 1 Or _
+                If Not IsNumeric(.cmb_Yearly_Month_1.Text) OrElse CInt(.cmb_Yearly_Month_1.Text) < 1 OrElse _
                     CInt(.cmb_Yearly_Month_1.Text) > 12 Then
                     .Is_Input_OK = False
                 End If
             End If
 
             If .cmb_Yearly_Month_2.Text.Length > 0 Then
-                If CInt(.cmb_Yearly_Month_2.Text) < 1 Or _
+                If Not IsNumeric(.cmb_Yearly_Month_2.Text) OrElse CInt(.cmb_Yearly_Month_2.Text) < 1 OrElse _
                     CInt(.cmb_Yearly_Month_2.Text) > 12 Then
                     .Is_Input_OK = False
                 End If
             End If
 
             If .cmb_Yearly_Month_3.Text.Length > 0 Then
-                If CInt(.cmb_Yearly_Month_3.Text) < 1 Or _
+                If Not IsNumeric(.cmb_Yearly_Month_3.Text) OrElse CInt(.cmb_Yearly_Month_3.Text) < 1 OrElse _
                     CInt(.cmb_Yearly_Month_3.Text) > 12 Then
                     .Is_Input_OK = False
                 End If
@@ -212,7 +212,7 @@ Public Class cls_Check : Inherits frm_Main
             Exit Sub
         End If
 
-        Index_of_exe = frm_Main.cmb_FileName.Text.IndexOf(".exe")
+        Index_of_exe = frm_Main.cmb_FileName.Text.ToLower.IndexOf(".exe")
         ' The text is cut just after the first ".exe", so arguments that follow are not part of
         ' the existence test. For example, "C:\a\b.exe /x" is checked as "C:\a\b.exe".
         Right_String = frm_Main.cmb_FileName.Text.Substring(0, Index_of_exe + 4)

@@ -58,6 +58,8 @@ Public Class cls_DGV
                 ' Reading and writing must keep the same encoding, or non-ASCII memos and file
                 ' names come back garbled.
                 tfp.SetDelimiters(vbTab.ToString)
+                ' The writers do not quote fields, so a quote that begins a memo is read as text.
+                tfp.HasFieldsEnclosedInQuotes = False
 
                 Dim currentRow() As String
 
@@ -485,6 +487,7 @@ Public Class cls_DGV
                     '区切り文字を'TAB'に設定
                     tfp.TextFieldType = FileIO.FieldType.Delimited
                     tfp.SetDelimiters(vbTab.ToString)
+                    tfp.HasFieldsEnclosedInQuotes = False
 
                     Dim currentRow() As String
                     Dim yomikomi As String
@@ -554,12 +557,12 @@ Public Class cls_DGV
     ''' </summary>
     Public Sub prc_Output_TSV_Log()
 
-        Dim objSW As New System.IO.StreamWriter(LogTSV,
+        Using objSW As New System.IO.StreamWriter(LogTSV,
                                             False,
                                             System.Text.Encoding.Default)
 
         ' Unlike the task writer, cells are not checked for Nothing. Every dgv_Log cell must hold
-        ' a value, or ToString throws partway through the already truncated file.
+        ' a value, or ToString throws partway through the already truncated file, which is then closed.
         Dim strWrite As String = ""
         Dim strTemp As String = ""
 
@@ -602,6 +605,7 @@ Public Class cls_DGV
         ' (5)閉じる
         objSW.Close()
         objSW.Dispose()
+        End Using
 
     End Sub
 

@@ -111,7 +111,7 @@ Public Class cls_Function
         If month = "" Then
             Return True
         Else
-            If CInt(month) < 1 OrElse CInt(month) > 12 Then
+            If Not IsNumeric(month) OrElse CInt(month) < 1 OrElse CInt(month) > 12 Then
                 Return False
             Else
                 Return True
@@ -142,7 +142,7 @@ Public Class cls_Function
             Return True
         Else
             ' Accepts 31 for any month.
-            If CInt(day) < 1 OrElse CInt(day) > 31 Then
+            If Not IsNumeric(day) OrElse CInt(day) < 1 OrElse CInt(day) > 31 Then
                 Return False
             Else
                 Return True
@@ -155,7 +155,7 @@ Public Class cls_Function
         If hour = "" Then
             Return True
         Else
-            If CInt(hour) < 0 OrElse CInt(hour) > 23 Then
+            If Not IsNumeric(hour) OrElse CInt(hour) < 0 OrElse CInt(hour) > 23 Then
                 Return False
             Else
                 Return True
@@ -168,7 +168,7 @@ Public Class cls_Function
         If minute = "" Then
             Return True
         Else
-            If CInt(minute) < 0 OrElse CInt(minute) > 59 Then
+            If Not IsNumeric(minute) OrElse CInt(minute) < 0 OrElse CInt(minute) > 59 Then
                 Return False
             Else
                 Return True

@@ -85,8 +85,8 @@ Public Class cls_Info_OS_Hardware
             '3
             frm_PcInfo.dgv_OS(1, 1).Value = strVersion.Substring(0, intPosition) + "  (Build " + strVersion.Substring(intPosition + 1, intLength) + ")"
 
-            ' CSDVersion comes back as DBNull when WMI has no value, and "-" is shown instead.
-            If IsDBNull(oManagement("CSDVersion")) Then
+            ' CSDVersion comes back as DBNull or Nothing when WMI has no value, and "-" is shown instead.
+            If IsDBNull(oManagement("CSDVersion")) OrElse oManagement("CSDVersion") Is Nothing Then
                 frm_PcInfo.dgv_OS(1, 2).Value = "-"
             Else
                 '4
@@ -185,9 +185,6 @@ Public Class cls_Info_OS_Hardware
     Private Sub prc_Get_Model()
         frm_PcInfo.dgv_Hardware.Rows.Add()
         myRow += 1
-        ' Two rows are added but myRow advances once. From here on the grid holds one row past
-        ' myRow, and each later Rows.Add plus myRow += 1 fills the row added by the step before.
-        frm_PcInfo.dgv_Hardware.Rows.Add()
         ' Reuses the Win32_ComputerSystem results that prc_Get_Maker left in the shared field, so
         ' prc_Get_Maker must run first.
         For Each oManagement In oManagementCollection
@@ -466,13 +463,15 @@ Public Class cls_Info_OS_Hardware
                 strLine = sr.ReadLine()
                 If strLine.Contains("ScreenHeight=") Then
                     position = strLine.IndexOf("=")
-                    '2
-                    strScreenHeight = System.Windows.Forms.Screen.PrimaryScreen.Bounds.Height
+                    '2 (a record without the size shows the primary screen's)
+                    strScreenHeight = strLine.Substring(position + 1).Trim
+                    If strScreenHeight = "" Then strScreenHeight = System.Windows.Forms.Screen.PrimaryScreen.Bounds.Height
                 End If
                 If strLine.Contains("ScreenWidth=") Then
                     position = strLine.IndexOf("=")
                     '2
-                    strScreenWidth = System.Windows.Forms.Screen.PrimaryScreen.Bounds.Width
+                    strScreenWidth = strLine.Substring(position + 1).Trim
+                    If strScreenWidth = "" Then strScreenWidth = System.Windows.Forms.Screen.PrimaryScreen.Bounds.Width
                     ' A row is written only on a ScreenWidth= line. If no ScreenHeight= line came
                     ' before it, the height part is empty or left over from an earlier record.
                     frm_PcInfo.dgv_Hardware.Rows.Add()
@@ -612,6 +611,7 @@ Public Class cls_Info_OS_Hardware
         gr.DrawImage(usedImage, 0, 0, usedImageWidth, usedImageHeight)
         Dim fnt As New Font("Times New Roman", 11)
         gr.DrawString(usedRatio.ToString & "%", fnt, System.Drawing.Brushes.White, 5, 4)
+        fnt.Dispose()
         frm_PcInfo.dgv_Hardware(3, myRow).Value = arrowImage
         frm_PcInfo.dgv_Hardware(4, myRow).Value = True
 

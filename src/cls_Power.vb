@@ -101,8 +101,8 @@ Public Class cls_Power
                 Exit Sub
             End If
 
-            'バッテリーの充電レベル表示
-            Select Case .BC_Status
+            'バッテリーの充電レベル表示（充電中のフラグを除いて）
+            Select Case .BC_Status And Not BatteryChargeStatus.Charging
                 Case BatteryChargeStatus.High
                     My.Forms.frm_Settings.lbl_Power_Information.Text &= "バッテリーの充電レベルは High、"
                 Case BatteryChargeStatus.Low

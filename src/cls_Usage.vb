@@ -18,6 +18,7 @@ Public Class cls_Usage
             Dim cpuUsage As Single = pc.NextValue()
             System.Threading.Thread.Sleep(1000)
             cpuUsage = pc.NextValue()
+            pc.Dispose()
             prc_Set_Image_CPU_Usage(cpuUsage)
 
         End If
@@ -35,8 +36,12 @@ Public Class cls_Usage
         g.DrawImage(img_cpu, 0, 0, width_cpu, height_cpu)
         Dim fnt As New Font("Times New Roman", 11)
         g.DrawString(Format(usageCPU, "0") & "%", fnt, Brushes.White, 5, 4)
+        fnt.Dispose()
 
+        ' The image that this one replaces is released.
+        Dim oldImage As Object = My.Forms.frm_PcInfo.dgv_Hardware(3, RowCPU).Value
         My.Forms.frm_PcInfo.dgv_Hardware(3, RowCPU).Value = bmp
+        If TypeOf oldImage Is Image Then CType(oldImage, Image).Dispose()
 
         img_cpu.Dispose()
         g.Dispose()
@@ -67,8 +72,11 @@ Public Class cls_Usage
         g.DrawImage(img_RAM, 0, 0, width_RAM, height_RAM)
         Dim fnt As New Font("Times New Roman", 11)
         g.DrawString(Format(Math.Floor(usageRAM * 100), "0") & "%", fnt, Brushes.White, 5, 4)
+        fnt.Dispose()
 
+        Dim oldImage As Object = My.Forms.frm_PcInfo.dgv_Hardware(3, RowMemory).Value
         My.Forms.frm_PcInfo.dgv_Hardware(3, RowMemory).Value = bmp
+        If TypeOf oldImage Is Image Then CType(oldImage, Image).Dispose()
 
         img_RAM.Dispose()
         g.Dispose()

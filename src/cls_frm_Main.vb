@@ -792,19 +792,22 @@ Public Class cls_frm_Main : Inherits frm_Main
             Exit Sub
           End If
         End If
+        ' A test start of a URL ends here too: the URL is started once.
+        Exit Sub
       End If
 
-      ' The extension is the last four characters in lower case. A name shorter than four
-      ' characters throws here and ends in the Catch.
+      ' The extension is the last four characters in lower case, or ".exe" for a program followed by
+      ' arguments. A name shorter than four characters throws here and ends in the Catch.
       Dim fileExt As String = prmFileName.Substring(prmFileName.Length - 4, 4).ToLower
+      If prmFileName.ToLower.Contains(".exe ") Then fileExt = ".exe"
 
       Dim FilePath As String
       Select Case fileExt
         Case ".lnk", ".bat"
           Proc.StartInfo.FileName = prmFileName
         Case ".exe"
-          ' The name is split at the first ".exe". Any text after it is passed as Arguments.
-          Dim iExtension As Integer = prmFileName.IndexOf(".exe")
+          ' The name is split at the first ".exe", in any case. Any text after it is passed as Arguments.
+          Dim iExtension As Integer = prmFileName.ToLower.IndexOf(".exe")
           FilePath = prmFileName.Substring(0, iExtension + 4)
           Dim iAppArg As Integer = FilePath.Length
           If iAppArg = prmFileName.Length Then

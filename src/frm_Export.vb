@@ -213,12 +213,12 @@ Public Class frm_Export
                 If Not .dgv_Log.Item(2, i).Value.ToString.Substring(0, 7) > endYearMonth Then
                     TextLine = ""
                     For j = 0 To .dgv_Log.ColumnCount - 1
-                        ' Every data cell is wrapped in double quotes, and DBNull gives an empty
-                        ' quoted field. The header row above is written unquoted.
+                        ' Every data cell is wrapped in double quotes, with its own quotes doubled, and
+                        ' DBNull gives an empty quoted field. The header row above is written unquoted.
                         If IsDBNull(.dgv_Log.Item(j, i).Value) Then
                             cellData = """" & """"
                         Else
-                            cellData = """" & .dgv_Log.Item(j, i).Value.ToString & """"
+                            cellData = """" & .dgv_Log.Item(j, i).Value.ToString.Replace("""", """""") & """"
                         End If
                         Select Case j
                             Case .dgv_Log.ColumnCount - 1
@@ -438,8 +438,10 @@ Public Class frm_Export
                           & "残り：" & .dgv_Log.RowCount.ToString("#,##0 件"),
                            "DalreZa", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
-            ' Recounts against the shortened log, so the label reflects the rows that remain.
+            ' Recounts against the shortened log, so the label reflects the rows that remain; with
+            ' none left for the month, export is disabled again.
             prc_Display_Target_Count()
+            If recCount = 0 Then btn_Export.Enabled = False
 
             ' ログ一覧が表示中なら件数を更新表示する
             If frm_Log.Visible Then

@@ -8,7 +8,7 @@ Public Class frm_LiveUpdate : Inherits Form
     Private App_PCVersion As String
     Private App_InstallPath As String = Application.StartupPath
     Private App_URI_VersionText As String = "http://vendor.example/software/download/DalreZa/Version.txt"
-    Private App_URI_AppFile As String = "http://vendor.example/software/download/DalreZa/DalreZa_New.exe"
+    Private App_URI_AppFile As String = "https://vendor.example/software/download/DalreZa/DalreZa_New.exe"
     Private App_HistoryURI As String = "http://vendor.example/software/history/history_DalreZa.html"
 
     Public Is_Connected_Yes As Boolean
@@ -36,7 +36,7 @@ Public Class frm_LiveUpdate : Inherits Form
                 btn_Execute_Update.Enabled = True
                 btn_Execute_Update.BackColor = Color.YellowGreen
                 btn_Execute_Update.Focus()
-            Else
+            ElseIf Is_Exist_Error = False Then
                 lbl_msg.Text = "最新版（Ver. " + App_PCVersion + "）をお使いです。" & vbCr & "アップデートする必要はありません。"
                 lbl_Version.Text = ""
                 btn_Execute_Update.Enabled = False
@@ -69,7 +69,8 @@ Public Class frm_LiveUpdate : Inherits Form
         str_Server_Version = StreamReader_Text.ReadToEnd()
         StreamReader_Text.Close()
 
-        If str_Server_Version > App_PCVersion Then
+        Dim Server_Version As Version = Nothing
+        If Version.TryParse(str_Server_Version.Trim, Server_Version) AndAlso Server_Version > New Version(App_PCVersion) Then
             ' ** サーバーのバージョンのほうが高い。
             Is_Exist_NewVersion = True
             btn_Execute_Update.Enabled = True
@@ -88,6 +89,8 @@ Public Class frm_LiveUpdate : Inherits Form
         Process1.Start()
         Process1.WaitForExit()
 
+        ' Without the installer's new file the running program is left in place.
+        If System.IO.File.Exists("C:\temp\DalreZa\DalreZa.exe") = False Then Exit Sub
         If System.IO.File.Exists(App_InstallPath & "\DalreZa_Old.exe") Then IO.File.Delete(App_InstallPath & "\DalreZa_Old.exe")
         My.Computer.FileSystem.RenameFile(App_InstallPath & "\DalreZa.exe", "DalreZa_Old.exe")
         System.IO.File.Copy("C:\temp\DalreZa\DalreZa.exe", App_InstallPath & "\DalreZa.exe")
@@ -158,7 +161,7 @@ Public Class frm_LiveUpdate : Inherits Form
                         Is_Connected_Yes = True
                     End If
                 Else
-                    Is_Connected_Yes = True
+                    Is_Connected_Yes = False
                     Exit Do
                 End If
             Loop

@@ -36,7 +36,7 @@ Public Class frm_Log
 
         Is_frmLog_Opened = True
         Me.Visible = False
-        frm_Export.ShowDialog()
+        If frm_Export.Visible Then frm_Export.Activate() Else frm_Export.ShowDialog()
 
     End Sub
 

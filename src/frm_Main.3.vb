@@ -330,8 +330,8 @@ Partial Public Class frm_Main
                 ' privilege, so the token adjustment must come before the call.
                 cls_SessionEnding.AdjustToken()
 
-                ' EWX_FORCE ends other applications without waiting for them to respond.
-                cls_SessionEnding.ExitWindowsEx(cls_SessionEnding.ExitWindows.EWX_POWEROFF Or cls_SessionEnding.ExitWindows.EWX_FORCE, 0)
+                ' EWX_FORCEIFHUNG ends only the applications that do not answer, so the others can save.
+                cls_SessionEnding.ExitWindowsEx(cls_SessionEnding.ExitWindows.EWX_POWEROFF Or cls_SessionEnding.ExitWindows.EWX_FORCEIFHUNG, 0)
 
             Case Else
 
@@ -528,7 +528,8 @@ Partial Public Class frm_Main
 
     Private Sub Menu_Export_Log_Click(sender As Object, e As EventArgs) Handles Menu_Export_Log.Click
 
-        frm_Export.ShowDialog()
+        ' The export that the start offered may still be open: it is brought to the front.
+        If frm_Export.Visible Then frm_Export.Activate() Else frm_Export.ShowDialog()
 
     End Sub
 

@@ -308,7 +308,10 @@ Partial Public Class frm_Main
         ' シェルに関連付けられたアイコンを取得する
         Dim myIcon As Icon = Icon.ExtractAssociatedIcon(fileName)
 
+        ' The icon and the image it replaces are released.
+        If pct_DalreZa.BackgroundImage IsNot Nothing Then pct_DalreZa.BackgroundImage.Dispose()
         pct_DalreZa.BackgroundImage = myIcon.ToBitmap()
+        myIcon.Dispose()
 
     End Sub
 

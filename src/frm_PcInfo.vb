@@ -92,6 +92,7 @@ Public Class frm_PcInfo
     ''' </summary>
     Private Declare Function SHGetFileInfo Lib "shell32.dll" (pszPath As String, dwFileAttributes As Integer,
             ByRef psfi As SHFILEINFO, cbFileInfo As Integer, uFlags As Integer) As IntPtr
+    Private Declare Function DestroyIcon Lib "user32.dll" (hIcon As IntPtr) As Boolean
 
     Private Sub prc_Get_IconImage()
         Dim shfi As New SHFILEINFO()
@@ -107,6 +108,8 @@ Public Class frm_PcInfo
         If Not hSuccess.Equals(IntPtr.Zero) Then
             Dim icn As System.Drawing.Icon = System.Drawing.Icon.FromHandle(shfi.hIcon)
             pct_App_Icon.BackgroundImage = icn.ToBitmap()
+            icn.Dispose()
+            DestroyIcon(shfi.hIcon)
         End If
     End Sub
 

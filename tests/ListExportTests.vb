@@ -41,6 +41,9 @@ Public Class ListExportTests
                    Ui.StartMain({}, lines)
                    Assert.Contains(Ui.Messages, Function(m) m.StartsWith("ログが 1,000 件を超えています。"))
                    Assert.True(MyProject.Forms.frm_Export.Visible)
+                   ' The menu's export while the offered one is still open.
+                   MyProject.Forms.frm_Main.Menu_Export_Log.PerformClick()
+                   Assert.True(MyProject.Forms.frm_Export.Visible)
                    MyProject.Forms.frm_Export.Close()
                End Sub)
     End Sub
@@ -56,7 +59,7 @@ Public Class ListExportTests
         Ui.Run(Sub()
                    Dim now = DateTime.Now
                    Dim lastMonth = now.AddMonths(-1)
-                   Dim main = Ui.StartMain({}, {LogLine("this-month", now), LogLine("last-month", lastMonth), LogLine("older", now.AddMonths(-3))})
+                   Dim main = Ui.StartMain({}, {LogLine("this-month", now), LogLine("last-month", lastMonth), LogLine("older", now.AddMonths(-3)).Replace("memo older", """older"" memo")})
                    Dim folder = Path.Combine(Path.GetTempPath(), "export-" & Guid.NewGuid().ToString("N"))
                    Directory.CreateDirectory(folder)
                    MySettings.Default.Export_Folder = folder
@@ -92,6 +95,7 @@ Public Class ListExportTests
 
                    Assert.EndsWith("DalreZaLog_Until_" & lastMonth.ToString("yyyy-MM") & ".csv", files("CSV"))
                    Assert.Contains("""last-month""," & """memo last-month""", File.ReadAllText(files("CSV")))
+                   Assert.Contains("""older"",""""""older"""" memo""", File.ReadAllText(files("CSV")))
                    Assert.Contains("last-month" & vbTab, File.ReadAllText(files("TSV")).Replace("""", ""))
                    Dim doc = System.Xml.Linq.XDocument.Load(files("XML"))
                    Assert.Equal({"last-month", "older"}, doc.Root.Elements("Line").Select(Function(l) l.Element("Log_Object").Value).OrderBy(Function(v) v).ToArray())

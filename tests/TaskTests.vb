@@ -17,7 +17,7 @@ Public Class TaskTests
                    main.cmb_Monthly_Day_1.Text = "末日"
                    main.cmb_Yearly_Month_1.Text = "12"
                    main.cmb_Yearly_Day_1.Text = "24"
-                   main.txt_Memo.Text = "manual"
+                   main.txt_Memo.Text = """manual"" page"
                    main.btn_Save_Task.PerformClick()
 
                    Assert.Contains(Ui.Messages, Function(m) m.StartsWith("スケジュールを追加しました"))
@@ -28,7 +28,7 @@ Public Class TaskTests
                    Assert.Equal("http://example.org/manual.html", main.cmb_FileName.Text)
                    Assert.Equal({"True", "True", "7", "30"}, {main.chk_Daily_YN.Checked.ToString(), main.rbt_Daily_HourMinutes.Checked.ToString(),
                                                                 main.cmb_Daily_Hour.Text, main.cmb_Daily_Minutes.Text})
-                   Assert.Equal({"月", "9", "末日", "12", "24", "manual"},
+                   Assert.Equal({"月", "9", "末日", "12", "24", """manual"" page"},
                                 {main.cmb_Weekly_DOW_1.Text, main.cmb_Weekly_Hour_1.Text, main.cmb_Monthly_Day_1.Text,
                                  main.cmb_Yearly_Month_1.Text, main.cmb_Yearly_Day_1.Text, main.txt_Memo.Text})
 
@@ -63,6 +63,11 @@ Public Class TaskTests
             Case 10 : m.cmb_Monthly_Week_N_2.Text = "2"
             Case 11 : m.cmb_Yearly_Month_1.Text = "5"
             Case 12 : m.txt_Memo.Text = "no schedule"
+            ' Pasted text that is not a number.
+            Case 13 : m.cmb_Daily_Hour.Text = "x"
+            Case 14 : m.cmb_Monthly_Day_1.Text = "x"
+            Case 15 : m.cmb_Monthly_Week_N_3.Text = "x"
+            Case 16 : m.cmb_Yearly_Month_2.Text = "x"
         End Select
     End Sub
 
@@ -70,7 +75,8 @@ Public Class TaskTests
         "「時」は", "「分」は", "日を指定するなら", "第 n 曜日を指定するなら", "正しい曜日を入力してください。",
         "月は 1～12", "文字が４文字未満", "選択されているファイルは存在しません", "毎日・指定する場合は",
         "入力にエラーがあります。起動時刻", "入力にエラーがあります。" & vbCr & "第ｎと曜日",
-        "入力にエラーがあります。" & vbCr & "月と日", "スケジュールが何も指定されていません"}
+        "入力にエラーがあります。" & vbCr & "月と日", "スケジュールが何も指定されていません",
+        "「時」は", "日を指定するなら", "第 n 曜日を指定するなら", "月は 1～12"}
 
     <Fact>
     Public Sub A_dropped_file_fills_the_file_name_box_and_dalreza_itself_is_refused()
@@ -152,6 +158,26 @@ Public Class TaskTests
                    Assert.Equal("winver.exe", main.cmb_FileName.Text)
                    Assert.Equal("火", main.cmb_Weekly_DOW_1.Text)
                    Assert.Equal(1, Ui.ReadTasks().Length)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_program_named_in_upper_case_is_saved_and_test_started_with_its_arguments()
+        Ui.Run(Sub()
+                   Dim program As String = Path.Combine(Ui.DataFolder, "..", "ECHO-ARGS.EXE")
+                   Dim marker As String = program & ".ran"
+                   Directory.CreateDirectory(Ui.DataFolder)
+                   File.WriteAllText(program, "#!/bin/sh" & vbLf & "echo ""$1"" > '" & marker & "'" & vbLf)
+                   Process.Start("chmod", "+x """ & program & """").WaitForExit()
+                   Dim main = Ui.ShowMain({})
+                   main.cmb_FileName.Text = program & " first"
+                   main.cmb_Weekly_DOW_1.Text = "月"
+                   main.btn_Save_Task.PerformClick()
+                   Assert.Contains(Ui.Messages, Function(m) m.StartsWith("スケジュールを追加しました"))
+
+                   main.btn_Exec_Test.PerformClick()
+                   Ui.WaitUntil(Function() File.Exists(marker))
+                   Assert.Equal("first", File.ReadAllText(marker).Trim())
                End Sub)
     End Sub
 
