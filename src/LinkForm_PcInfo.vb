@@ -72,7 +72,7 @@ Public Class LinkForm_PcInfo
     '------------------------------------------------------------------------------------------'
     '   Initialize Form                                                                        '
     '------------------------------------------------------------------------------------------'
-    Private Sub frm_VersionInfo_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+    Private Sub LinkForm_PcInfo_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
 
         ' Order matters: the grids are styled before rows are added, the hardware rows are created
         ' before they are filled, and the selection is cleared only after all rows exist.
@@ -581,7 +581,7 @@ Public Class LinkForm_PcInfo
 
     End Sub
 
-    Private Sub frm_Infomation_SizeChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Me.SizeChanged
+    Private Sub LinkForm_PcInfo_SizeChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Me.SizeChanged
         ' This keeps column widths and button positions in step with the form size.
         Call prc_Adjust_Controls()
     End Sub

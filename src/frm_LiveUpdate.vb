@@ -141,7 +141,7 @@ Public Class frm_LiveUpdate : Inherits Form
         End With
     End Sub
 
-    Private Sub btn_Quit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Close.Click
+    Private Sub btn_Close_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Close.Click
         Me.Close()
     End Sub
 
@@ -195,11 +195,11 @@ Public Class frm_LiveUpdate : Inherits Form
         btn_History.BackColor = Color.LightGreen
     End Sub
 
-    Private Sub btn_Run_Update_MouseEnter(sender As Object, e As EventArgs) Handles btn_Execute_Update.MouseEnter
+    Private Sub btn_Execute_Update_MouseEnter(sender As Object, e As EventArgs) Handles btn_Execute_Update.MouseEnter
         btn_Execute_Update.BackColor = Color.Yellow
     End Sub
 
-    Private Sub btn_Run_Update_MouseLeave(sender As Object, e As EventArgs) Handles btn_Execute_Update.MouseLeave
+    Private Sub btn_Execute_Update_MouseLeave(sender As Object, e As EventArgs) Handles btn_Execute_Update.MouseLeave
         btn_Execute_Update.BackColor = Color.YellowGreen
     End Sub
 

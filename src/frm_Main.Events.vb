@@ -161,7 +161,7 @@ Partial Public Class frm_Main
     End Sub
 
 
-    Private Sub NotifyIcon1_MouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles NotifyIcon.MouseClick
+    Private Sub NotifyIcon_MouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles NotifyIcon.MouseClick
 
         Select Case e.Button
 
@@ -512,7 +512,7 @@ Partial Public Class frm_Main
     End Sub
 
 
-    Private Sub Menu_ShowS_Task_Click(sender As Object, e As EventArgs) Handles Menu_Show_Task.Click
+    Private Sub Menu_Show_Task_Click(sender As Object, e As EventArgs) Handles Menu_Show_Task.Click
 
         frm_Task.Show()
 
@@ -808,7 +808,7 @@ Partial Public Class frm_Main
     ''' Only the Windows-start radio is wired here. The hour-and-minute branch below runs when that
     ''' radio's state changes.
     ''' </summary>
-    Private Sub rbt_Windows_Hour_CheckedChanged(sender As Object, e As EventArgs) Handles rbt_Daily_WindowsStart.CheckedChanged
+    Private Sub rbt_Daily_WindowsStart_CheckedChanged(sender As Object, e As EventArgs) Handles rbt_Daily_WindowsStart.CheckedChanged
 
         If Is_Ignore_Event = True Then Exit Sub
 
@@ -966,7 +966,7 @@ Partial Public Class frm_Main
     ''' This handler has no Is_Ignore_Event check, so it also runs when an hour is cleared from
     ''' code.
     ''' </summary>
-    Private Sub cmb_Weekly_Time_TextChanged(sender As Object, e As EventArgs) Handles cmb_Weekly_Hour_1.TextChanged,
+    Private Sub cmb_Weekly_Hour_TextChanged(sender As Object, e As EventArgs) Handles cmb_Weekly_Hour_1.TextChanged,
                                                                                       cmb_Weekly_Hour_2.TextChanged,
                                                                                       cmb_Weekly_Hour_3.TextChanged
 

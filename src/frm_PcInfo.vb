@@ -12,7 +12,7 @@ Public Class frm_PcInfo
     Dim SecondCnt As Integer = 0
     Dim IsFormShown As Boolean = False
 
-    Private Sub frm_VersionInfo_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frm_PcInfo_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Call prc_Get_AppInfo()
         Call prc_Get_IconImage()
         Call cls_DGV.prc_Clear_dgv_OS_Hardware()

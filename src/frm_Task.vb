@@ -2,7 +2,7 @@ Imports DalreZa.cls_DGV
 
 Public Class frm_Task
 
-    Private Sub frm_Schedule_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frm_Task_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         '----- Schedule
         Call cls_DGV.prc_Prepare_dgv_Task_Copied()

@@ -24,11 +24,11 @@ Public Class frm_WebBrowser
         lbl_Please_Wait.Visible = False
     End Sub
     ''' <summary>
-    ''' btnCanGoBack Click Event
+    ''' btn_Browser_GoBack Click Event
     ''' </summary>
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
-    Private Sub btnCanGoBack_Click(sender As Object, e As EventArgs) Handles btn_Browser_GoBack.Click
+    Private Sub btn_Browser_GoBack_Click(sender As Object, e As EventArgs) Handles btn_Browser_GoBack.Click
         ' 前のページに戻れるのは、起動後に２ページ以上遷移させてから
         If WebBrowser1.CanGoBack() Then
             WebBrowser1.GoBack() ' History を戻る
@@ -90,19 +90,19 @@ Public Class frm_WebBrowser
         End If
     End Sub
     ''' <summary>
-    ''' btn_Browser_Refresh_MouseEnter Event
+    ''' btn_Browser_GoBack_MouseEnter Event
     ''' </summary>
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
-    Private Sub btn_Browser_Refresh_MouseEnter(sender As Object, e As EventArgs) Handles btn_Browser_GoBack.MouseEnter
+    Private Sub btn_Browser_GoBack_MouseEnter(sender As Object, e As EventArgs) Handles btn_Browser_GoBack.MouseEnter
         btn_Browser_GoBack.BackColor = Color.Yellow
     End Sub
     ''' <summary>
-    ''' btn_Browser_Refresh_MouseLeave Event
+    ''' btn_Browser_GoBack_MouseLeave Event
     ''' </summary>
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
-    Private Sub btn_Browser_Refresh_MouseLeave(sender As Object, e As EventArgs) Handles btn_Browser_GoBack.MouseLeave
+    Private Sub btn_Browser_GoBack_MouseLeave(sender As Object, e As EventArgs) Handles btn_Browser_GoBack.MouseLeave
         ' Gainsboro must match the designer's BackColor so that leaving restores the original
         ' look.
         btn_Browser_GoBack.BackColor = Color.Gainsboro

@@ -21,7 +21,7 @@ Public Class TrayTests
                        Assert.False(main.Visible)
                        Assert.Equal("DalreZa 開始", LogResults()(0))
 
-                       Raise(main, "NotifyIcon1_MouseClick", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+                       Raise(main, "NotifyIcon_MouseClick", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
                        Assert.True(main.Visible)
                        Assert.False(main.NotifyIcon.Visible)
 
