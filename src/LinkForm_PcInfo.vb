@@ -197,16 +197,16 @@ Public Class LinkForm_PcInfo
     Private Sub prc_Get_IconImage()
         Dim objFI As New SHFILEINFO
         Dim hImg As IntPtr
-        Dim hIcon As Icon
+        Dim appIcon As Icon
 
         ' A nonzero return means success, and only then does objFI.hIcon hold an icon. On failure
         ' the designer's default image stays.
         hImg = SHGetFileInfo(AppExePath, 0, objFI, Marshal.SizeOf(objFI), (SHGFI_ICON))
 
         If Not hImg.Equals(IntPtr.Zero) Then    'Error check
-            hIcon = Icon.FromHandle(objFI.hIcon)
-            pct_App_Icon.BackgroundImage = hIcon.ToBitmap
-            hIcon.Dispose()
+            appIcon = Icon.FromHandle(objFI.hIcon)
+            pct_App_Icon.BackgroundImage = appIcon.ToBitmap
+            appIcon.Dispose()
             DestroyIcon(objFI.hIcon)
         End If
 
@@ -433,7 +433,7 @@ Public Class LinkForm_PcInfo
     Private Sub prc_Get_VideoController()
 
         Dim intIndx As Integer
-        Dim strDrive() As String = Nothing
+        Dim strController() As String = Nothing
 
         intIndx = 0
 
@@ -443,7 +443,7 @@ Public Class LinkForm_PcInfo
 
         ' The index only advances for controllers with a Description, so the numbering [1], [2]...
         ' has no gaps. An empty result gives an empty array.
-        ReDim strDrive(oManagementCollection.Count - 1)
+        ReDim strController(oManagementCollection.Count - 1)
         ' The row starts as an empty string so the ToString concatenation below has a value to
         ' append to.
         dgv_Hardware(1, 4).Value = ""
@@ -451,8 +451,8 @@ Public Class LinkForm_PcInfo
         For Each objMO As ManagementObject In oManagementCollection
             If IsDBNull(objMO("Description")) = True OrElse objMO("Description") Is Nothing Then
             Else
-                strDrive(intIndx) = "[" & intIndx + 1 & "] " & objMO("Description").ToString & "  "
-                dgv_Hardware(1, 4).Value = dgv_Hardware(1, 4).Value.ToString & strDrive(intIndx)
+                strController(intIndx) = "[" & intIndx + 1 & "] " & objMO("Description").ToString & "  "
+                dgv_Hardware(1, 4).Value = dgv_Hardware(1, 4).Value.ToString & strController(intIndx)
                 intIndx = intIndx + 1
             End If
         Next

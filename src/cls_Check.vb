@@ -168,7 +168,7 @@ Public Class cls_Check : Inherits frm_Main
         Dim Is_URL As Boolean = False
         Dim Tail4 As String
         Dim Index_of_exe As Integer
-        Dim Right_String As String
+        Dim Exe_Path As String
 
         ' Names taken from cmb_SystemTask's list are accepted without any file check.
         For i As Integer = 0 To frm_Main.cmb_SystemTask.Items.Count - 1
@@ -215,9 +215,9 @@ Public Class cls_Check : Inherits frm_Main
         Index_of_exe = frm_Main.cmb_FileName.Text.ToLower.IndexOf(".exe")
         ' The text is cut just after the first ".exe", so arguments that follow are not part of
         ' the existence test. For example, "C:\a\b.exe /x" is checked as "C:\a\b.exe".
-        Right_String = frm_Main.cmb_FileName.Text.Substring(0, Index_of_exe + 4)
+        Exe_Path = frm_Main.cmb_FileName.Text.Substring(0, Index_of_exe + 4)
 
-        If File.Exists(Right_String) = False Then
+        If File.Exists(Exe_Path) = False Then
             MessageBox.Show("選択されているファイルは存在しません。" & vbCr & _
                 "URL なら先頭に http:// などが必要です", "DalreZa", _
                 MessageBoxButtons.OK, MessageBoxIcon.Error)

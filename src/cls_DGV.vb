@@ -1,5 +1,5 @@
 Option Explicit On
-Imports DalreZa.frm_main
+Imports DalreZa.frm_Main
 
 ''' <summary>
 ''' クラス名：cls_DGV
@@ -615,7 +615,7 @@ Public Class cls_DGV
     ''' </summary>
     Public Sub prc_Prepare_dgv_Task()
 
-        With frm_main.dgv_Task
+        With frm_Main.dgv_Task
 
             ' The hidden grid is the in-memory copy of the file. The _Copied grids on other forms
             ' are the visible views.

@@ -123,13 +123,13 @@ Public Class cls_Function
     Public Function fnc_IsValid_DOW(dow As String) As Boolean
         ' The empty entry lets a blank weekday pass.
         Dim arrDaysOfWeek() As String = {"", "月", "火", "水", "木", "金", "土", "日"}
-        Dim checkCORR As Integer = 0
+        Dim matchCount As Integer = 0
         For i As Integer = 0 To 7
             If dow = arrDaysOfWeek(i) Then
-                checkCORR += 1
+                matchCount += 1
             End If
         Next
-        If checkCORR = 0 Then
+        If matchCount = 0 Then
             Return False
         Else
             Return True

@@ -670,7 +670,7 @@ Public Class cls_Info_OS_Hardware
         Dim c_defaultPrinter As String = printerDoc.PrinterSettings.PrinterName
         Dim rowIdx As Integer = 0
 
-        For Each pkInstalledPrinters As String In Printing.PrinterSettings.InstalledPrinters
+        For Each installedPrinter As String In Printing.PrinterSettings.InstalledPrinters
             frm_PcInfo.dgv_Hardware.Rows.Add()
             myRow += 1
             rowIdx += 1
@@ -678,16 +678,16 @@ Public Class cls_Info_OS_Hardware
                 '0
                 frm_PcInfo.dgv_Hardware(0, myRow).Value = "プリンター"
             End If
-            If pkInstalledPrinters = c_defaultPrinter Then
+            If installedPrinter = c_defaultPrinter Then
                 '1
                 frm_PcInfo.dgv_Hardware(1, myRow).Value = New Bitmap(My.Resources.Check_Green_28x28)
                 '2
-                frm_PcInfo.dgv_Hardware(2, myRow).Value = pkInstalledPrinters & "（通常使用するプリンター）"
+                frm_PcInfo.dgv_Hardware(2, myRow).Value = installedPrinter & "（通常使用するプリンター）"
             Else
                 '1
                 frm_PcInfo.dgv_Hardware(1, myRow).Value = New Bitmap(My.Resources.Printer_LinedImage_28x28)
                 '2
-                frm_PcInfo.dgv_Hardware(2, myRow).Value = pkInstalledPrinters
+                frm_PcInfo.dgv_Hardware(2, myRow).Value = installedPrinter
             End If
 
         Next

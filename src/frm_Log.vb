@@ -20,10 +20,10 @@ Public Class frm_Log
             dgv_Log_Copied.Rows.RemoveAt(0)
         Next
 
-        For Ld As Integer = 0 To frm_Main.dgv_Log.RowCount - 1
+        For i_Row As Integer = 0 To frm_Main.dgv_Log.RowCount - 1
             dgv_Log_Copied.Rows.Add()
-            For Lc As Integer = 0 To frm_Main.dgv_Log.ColumnCount - 1
-                dgv_Log_Copied(Lc, Ld).Value = frm_Main.dgv_Log(Lc, Ld).Value
+            For i_Col As Integer = 0 To frm_Main.dgv_Log.ColumnCount - 1
+                dgv_Log_Copied(i_Col, i_Row).Value = frm_Main.dgv_Log(i_Col, i_Row).Value
             Next
         Next
         dgv_Log_Copied.ClearSelection()

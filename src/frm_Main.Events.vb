@@ -180,10 +180,10 @@ Partial Public Class frm_Main
             Case System.Windows.Forms.MouseButtons.Right
 
                 '-- 右クリック: サブメニューを表示
-                Dim prmPoint As Point = System.Windows.Forms.Cursor.Position
+                Dim myPoint As Point = System.Windows.Forms.Cursor.Position
                 ' Offsetting by 20 pixels up and left puts the pointer inside the menu. MouseLeave
                 ' then closes it once the pointer moves out.
-                NotifyIcon_ContextMenu.Show(prmPoint.X - 20, prmPoint.Y - 20)
+                NotifyIcon_ContextMenu.Show(myPoint.X - 20, myPoint.Y - 20)
                 NotifyIcon_ContextMenu.Focus()
 
         End Select

@@ -12,12 +12,12 @@ Public Class frm_Task
             dgv_Task_Copied.Rows.RemoveAt(0)
         Next
 
-        For Ld As Integer = 0 To frm_Main.dgv_Task.RowCount - 1
+        For i_Row As Integer = 0 To frm_Main.dgv_Task.RowCount - 1
             dgv_Task_Copied.Rows.Add()
-            For Lc As Integer = 0 To frm_Main.dgv_Task.ColumnCount - 1
+            For i_Col As Integer = 0 To frm_Main.dgv_Task.ColumnCount - 1
                 ' Cells are copied by position, so frm_Main.dgv_Task must not have more than these
-                ' 26 columns.
-                dgv_Task_Copied(Lc, Ld).Value = frm_Main.dgv_Task(Lc, Ld).Value
+                ' 29 columns.
+                dgv_Task_Copied(i_Col, i_Row).Value = frm_Main.dgv_Task(i_Col, i_Row).Value
             Next
         Next
         dgv_Task_Copied.ClearSelection()
