@@ -618,19 +618,16 @@ Public Class LinkForm_PcInfo
     End Sub
 
     Private Sub btn_Version_Info_Click(sender As Object, e As EventArgs) Handles btn_Version_Info.Click
-        Dim Proc As Process = New Process()
 
         Process.Start("winver.exe")
     End Sub
 
     Private Sub btn_System_Info_Click(sender As Object, e As EventArgs) Handles btn_System_Info.Click
-        Dim Proc As Process = New Process()
 
         Process.Start("msinfo32.exe")
     End Sub
 
     Private Sub btn_System_Property_Click(sender As Object, e As EventArgs) Handles btn_System_Property.Click
-        Dim Proc As Process = New Process()
 
         Process.Start("control.exe", "system")	' System	プロパティ
     End Sub

@@ -165,7 +165,6 @@ Public Class cls_Check : Inherits frm_Main
     Public Sub prc_Check_cmb_FileName()
         If frm_Main.cmb_FileName.Text.Length = 0 Then Exit Sub
 
-        Dim Is_URL As Boolean = False
         Dim Tail4 As String
         Dim Index_of_exe As Integer
         Dim Exe_Path As String

@@ -76,7 +76,7 @@ Public Class cls_MySettings
 
         Dim fvi As FileVersionInfo = FileVersionInfo.GetVersionInfo(System.Reflection.Assembly.GetExecutingAssembly().Location)
 
-        Return fvi.ProductVersion.ToString
+        Return fvi.ProductVersion
 
     End Function
 

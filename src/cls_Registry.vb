@@ -19,7 +19,6 @@ Public Class cls_Registry
              "Software\Microsoft\Windows\CurrentVersion\Run"
         regkey = Registry.CurrentUser.OpenSubKey(strSubKey, True)
 
-        Dim path = Assembly.GetExecutingAssembly().Location
 
         regkey.SetValue(Application.ProductName, Application.ExecutablePath)
 

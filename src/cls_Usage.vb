@@ -31,7 +31,7 @@ Public Class cls_Usage
         Dim g As Graphics = Graphics.FromImage(bmp)
         Dim img_cpu As Image = My.Resources.img_Used
         Dim width_cpu As Integer = My.Forms.frm_PcInfo.dgv_Hardware.Columns(3).Width * (usageCPU / 100)
-        Dim height_cpu As Object = My.Forms.frm_PcInfo.dgv_Hardware.RowTemplate.Height
+        Dim height_cpu As Integer = My.Forms.frm_PcInfo.dgv_Hardware.RowTemplate.Height
 
         g.DrawImage(img_cpu, 0, 0, width_cpu, height_cpu)
         Dim fnt As New Font("Times New Roman", 11)
@@ -67,7 +67,7 @@ Public Class cls_Usage
         Dim g As Graphics = Graphics.FromImage(bmp)
         Dim img_RAM As Image = My.Resources.img_Used
         Dim width_RAM As Integer = My.Forms.frm_PcInfo.dgv_Hardware.Columns(3).Width * usageRAM
-        Dim height_RAM As Object = My.Forms.frm_PcInfo.dgv_Hardware.RowTemplate.Height
+        Dim height_RAM As Integer = My.Forms.frm_PcInfo.dgv_Hardware.RowTemplate.Height
 
         g.DrawImage(img_RAM, 0, 0, width_RAM, height_RAM)
         Dim fnt As New Font("Times New Roman", 11)

@@ -43,7 +43,6 @@ Public Class cls_frm_Main : Inherits frm_Main
           Case 6 : myDate = #1/9/2016#
         End Select
 
-        Dim enumDayOfWeek As System.DayOfWeek = myDate.DayOfWeek
         Dim dow As Integer = myDate.DayOfWeek
         .cmb_Weekly_DOW_1.Items.Add(aryDOW(dow))
         .cmb_Weekly_DOW_2.Items.Add(aryDOW(dow))
@@ -169,7 +168,7 @@ Public Class cls_frm_Main : Inherits frm_Main
           .cmb_FileName.Text = .OpenFileDialog.FileName
           .cmb_FileName.ForeColor = Color.Black
           .grp_Schedule_Items.Enabled = True
-          .btn_Open_File.BackColor = Color.Cornsilk
+          .btn_Open_File.BackColor = frm_Main.color_Default
           .btn_Delete_Task.Enabled = True
           .btn_Save_Task.Enabled = True
           .btn_Exec_Test.Enabled = True
@@ -543,8 +542,8 @@ Public Class cls_frm_Main : Inherits frm_Main
           * 100 + CInt(frm_Main.dgv_Task.Item(5, i).Value.ToString)
 
         Dim myHHmm_Now As Integer = _
-          CInt(Date.Now.ToString("HH").ToString) * 100 _
-          + CInt(Date.Now.ToString("mm").ToString)
+          CInt(Date.Now.ToString("HH")) * 100 _
+          + CInt(Date.Now.ToString("mm"))
 
 
         ' When this setting is on, the first pass at or after the set time launches the task. When
@@ -780,7 +779,6 @@ Public Class cls_frm_Main : Inherits frm_Main
       End If
 
       If cls_Function.fnc_is_URL(prmFileName) Then
-        Proc.StartInfo.FileName = prmFileName
         If cls_Function.fnc_Open_File_or_URL(prmFileName) Then '起動に成功
           If frm_Main.Is_Exec_Test = False Then
             frm_Main.prc_Insert_dgv_Log_Row(prmFileName, prmMemo, "起動 URL")

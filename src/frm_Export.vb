@@ -323,7 +323,6 @@ Public Class frm_Export
         With frm_Main
             Dim myStr As String
             For i = 0 To .dgv_Log.ColumnCount - 1
-                myStr = ""
                 ' The "Exp_" prefix is removed from header names. A name left empty becomes a
                 ' space, then &nbsp;, so the cell still has content.
                 myStr = Replace(.dgv_Log.Columns(i).Name, "Exp_", "")
@@ -392,8 +391,7 @@ Public Class frm_Export
                       = DialogResult.Yes Then
 
             ' Starting a document path opens it with its associated application.
-            Process1.StartInfo.FileName = ExportFileName
-            cls_Function.fnc_Open_File_or_URL(Process1.StartInfo.FileName)
+            cls_Function.fnc_Open_File_or_URL(ExportFileName)
 
         End If
 

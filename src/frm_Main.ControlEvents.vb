@@ -72,7 +72,6 @@ Partial Public Class frm_Main
         btn_Exec_Test.Enabled = True
         btn_Save_Task.Enabled = True
         btn_Delete_Task.Enabled = True
-        btn_Exec_Test.Enabled = True
     End Sub
     Private Sub cmb_KeyDown(ByVal sender As Object,
                             ByVal e As System.Windows.Forms.KeyEventArgs) _
@@ -205,9 +204,9 @@ Partial Public Class frm_Main
             Dim loc As Point = Me.PointToClient(Cursor.Position)
 
             ' The icon preview follows the cursor in form client coordinates.
-            pct_DalreZa.Location = New Point(loc.X, loc.Y)
+            pct_DalreZa.Location = loc
             '//アイコンを抽出
-            Call prc_Get_IconImage(fileNames(0).ToString)
+            Call prc_Get_IconImage(fileNames(0))
             pct_DalreZa.Visible = True
 
         End If
@@ -258,9 +257,9 @@ Partial Public Class frm_Main
             '//D&DマウスのLocationを取得
             Dim loc As Point = Me.PointToClient(Cursor.Position)
 
-            pct_DalreZa.Location = New Point(loc.X, loc.Y)
+            pct_DalreZa.Location = loc
             '//アイコンを抽出
-            Call prc_Get_IconImage(fileNames(0).ToString)
+            Call prc_Get_IconImage(fileNames(0))
             pct_DalreZa.Visible = True
 
         End If

@@ -141,8 +141,7 @@ Partial Public Class frm_Main
             If TypeOf (cl) Is ListBox Then
                 ' With IntegralHeight on, a ListBox snaps its height to whole item rows, so its
                 ' scaled height would drift from the ratio on each call.
-                Dim lstBox As ListBox = DirectCast(cl, ListBox)
-                lstBox.IntegralHeight = False
+                DirectCast(cl, ListBox).IntegralHeight = False
             End If
 
             ' Font size follows the height ratio only, so stretching the window sideways alone

@@ -55,16 +55,14 @@ Public Class frm_PcInfo
                 Call cls_Usage.prc_CPU_Usage()
                 Call cls_Usage.prc_RAM_Usage()
 
-                Dim strDotPeeling As String = New String("."c, SecondCnt)
-                lbl_SecondDot.Text = strDotPeeling
+                lbl_SecondDot.Text = New String("."c, SecondCnt)
 
             Case > 5
                 SecondCnt = 0
                 lbl_SecondDot.Text = ""
 
             Case Else
-                Dim strDotPeeling As String = New String("."c, SecondCnt)
-                lbl_SecondDot.Text = strDotPeeling
+                lbl_SecondDot.Text = New String("."c, SecondCnt)
 
         End Select
     End Sub
@@ -136,17 +134,14 @@ Public Class frm_PcInfo
     End Sub
 
     Private Sub btn_Version_Info_Click(sender As Object, e As EventArgs) Handles btn_Version_Info.Click
-        Dim processHello As System.Diagnostics.Process = New System.Diagnostics.Process()
         System.Diagnostics.Process.Start("winver.exe")
     End Sub
 
     Private Sub btn_System_Info_Click(sender As Object, e As EventArgs) Handles btn_System_Info.Click
-        Dim processHello As System.Diagnostics.Process = New System.Diagnostics.Process()
         System.Diagnostics.Process.Start("msinfo32.exe")
     End Sub
 
     Private Sub btn_System_Property_Click(sender As Object, e As EventArgs) Handles btn_System_Property.Click
-        Dim processHello As System.Diagnostics.Process = New System.Diagnostics.Process()
         System.Diagnostics.Process.Start("control.exe", "system")
     End Sub
     ''' <summary>

@@ -124,7 +124,7 @@ Public Class frm_WebBrowser
         btn_Close.BackColor = Color.Gainsboro
     End Sub
     ''' <summary>
-    ''' Form_SizeChanged Evnet
+    ''' Form_SizeChanged Event
     ''' </summary>
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
