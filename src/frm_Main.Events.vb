@@ -52,7 +52,7 @@ Partial Public Class frm_Main
         ' With no tasks registered the form stays normal and appears in the taskbar.
         If dgv_Task.RowCount = 0 Then
             cmb_FileName.Text = Default_FileName_Msg
-            cmb_FileName.ForeColor = Color.Red
+            cmb_FileName.ForeColor = color_Warning
             btn_Exec_Test.Enabled = False
             btn_Delete_Task.Enabled = False
             btn_Save_Task.Enabled = False
