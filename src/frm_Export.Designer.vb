@@ -40,7 +40,6 @@ Partial Class frm_Export
         Me.Column5 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.Column6 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.Column7 = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.Process1 = New System.Diagnostics.Process()
         Me.grp_Period = New System.Windows.Forms.GroupBox()
         Me.lbl_Target_Count = New System.Windows.Forms.Label()
         Me.Label2 = New System.Windows.Forms.Label()
@@ -187,16 +186,6 @@ Partial Class frm_Export
         Me.Column7.ReadOnly = True
         Me.Column7.Visible = False
         '
-        'Process1
-        '
-        Me.Process1.StartInfo.Domain = ""
-        Me.Process1.StartInfo.LoadUserProfile = False
-        Me.Process1.StartInfo.Password = Nothing
-        Me.Process1.StartInfo.StandardErrorEncoding = Nothing
-        Me.Process1.StartInfo.StandardOutputEncoding = Nothing
-        Me.Process1.StartInfo.UserName = ""
-        Me.Process1.SynchronizingObject = Me
-        '
         'grp_Period
         '
         Me.grp_Period.BackColor = System.Drawing.Color.WhiteSmoke
@@ -283,7 +272,6 @@ Partial Class frm_Export
     Friend WithEvents Column6 As DataGridViewTextBoxColumn
     Friend WithEvents Column7 As DataGridViewTextBoxColumn
     Friend WithEvents rbt_TSV As RadioButton
-    Friend WithEvents Process1 As Process
     Friend WithEvents grp_Period As GroupBox
     Friend WithEvents Label2 As Label
     Friend WithEvents cmb_YearMonth As ComboBox
